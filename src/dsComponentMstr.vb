@@ -1,0 +1,4 @@
+Partial Public Class dsComponentMstr
+    Partial Class ComponentsMstrDataTable
+    End Class
+End Class
