@@ -29,6 +29,18 @@ Partial Public Class FrmMain
     ' Grid Object & Other Variables
     Private _ds As dsTagData
 
+    ' Feature switches: every feature of the station is on.
+    Private ReadOnly _scnFeature_ChangeRowColor As New FeatureSwitch
+    Private ReadOnly _scnFeature_Options As New FeatureSwitch
+    Private ReadOnly _scnFeature_SelectAll As New FeatureSwitch
+    Private ReadOnly _scnFeature_BarcodeScanner As New FeatureSwitch
+    Private ReadOnly _scnFeature_Search As New FeatureSwitch
+    Private ReadOnly _scnFeature_Core As New FeatureSwitch
+
+    Private Class FeatureSwitch
+        Public ReadOnly IsAllowed As Boolean = True
+    End Class
+
 #End Region 'Fields
 
 
@@ -180,9 +192,9 @@ Partial Public Class FrmMain
 
                     If Not coreEndPointName = App.Configuration.CoreEndPointName Then
                         If _core IsNot Nothing Then StationData_CoreDisconnect()
-                        If _printer IsNot Nothing Then
-                            If Not _printer.PrinterSerialNbr = "" Then
-                                StationData_CoreConnect(_printer.PrinterSerialNbr)
+                        If mPrintControl IsNot Nothing Then
+                            If Not mPrintControl.PrinterSerialNbr = "" Then
+                                StationData_CoreConnect(mPrintControl.PrinterSerialNbr)
                             End If
                         End If
                     End If
@@ -232,7 +244,7 @@ Partial Public Class FrmMain
 #Region "Core CLient"
 
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click
-        If Not _scnFeature_SelectAll.IsAllowed Then
+        If _scnFeature_SelectAll.IsAllowed Then
             If Not _reInitializingDataLists Then
                 If btnSelectAll.Text = "Select All" Then
                     If gvTags.RowCount > 0 Then
@@ -278,7 +290,7 @@ Partial Public Class FrmMain
             Else
                 ' Reset reloads the grid and clears the job box, and puts the button back into
                 ' search mode.
-                GridView_ReloadAllData()
+                clearTags()
                 txtJobNum.Text = String.Empty
                 btnSearchReset.Text = "&Search"
             End If
@@ -292,8 +304,8 @@ Partial Public Class FrmMain
         ' on the other status labels.
         lblTagCount.Text = String.Format(lblTagCount.Tag.ToString, 0)
         lblTagCount.Left = (Width / 2) - (lblTagCount.Width / 2)
-        _ds.TagData.Clear()
-        _ds.TagData.AcceptChanges()
+        thy_dsTagData.TagData.Clear()
+        thy_dsTagData.TagData.AcceptChanges()
 
     End Sub
 
@@ -361,6 +373,11 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
+    Private Sub DevCtrl_DevicesDisconnect()
+        StopPrintControl()
+        DevCtrl_BarCodeScanner_Disconnect()
+    End Sub
+
     Private Sub DevCtrl_BarCodeScanner_BarCodeReceived(ByVal m As scanner, ByVal barcode As BarcodeScanData)
         '' When using the button press to trigger the scan, most often the DataHandler method below on the UI thread.
         '' So checking for IvokeRequired will ensure that we are on the UI thread since the Barcode read function was updating
@@ -426,7 +443,7 @@ Partial Public Class FrmMain
                 End If
 
                 ' Clear Filters & Grid here
-                GridView_ReloadAllData()
+                clearTags()
 
                 ' No message is shown unless the client exists, is connected and is running;
                 ' otherwise the search quietly does nothing.
@@ -453,6 +470,22 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Before the Options dialog: search and Select All wait until the devices run again. The
+    ''' CORE stays connected.
+    ''' </summary>
+    Private Sub StationData_CoreRelease()
+        _reInitializingDataLists = True
+    End Sub
+
+    ''' <summary>
+    ''' After the Options dialog: the printer and the scanner run again with the saved settings.
+    ''' </summary>
+    Private Sub StationData_CoreInitialize()
+        LoadSiComponent()
+        _reInitializingDataLists = False
+    End Sub
+
     Private Sub StationData_CoreConnect(ByVal serialNbr As String)
         If _scnFeature_Core.IsAllowed Then
             Try
@@ -464,9 +497,9 @@ Partial Public Class FrmMain
                 _core = New CoreClientControl(App.Configuration.CoreEndPointName, serialNbr)
                 AddHandler _core.AuthenticationChanged, AddressOf ClientAuth
                 AddHandler _core.ConnectionStatusChanged, AddressOf StatusChanged
-                AddHandler CoreCallbackHandler.StationItemsEvent, AddressOf ComponentMstrResponse
-                AddHandler CoreCallbackHandler.VisibilityMonitorEvent, AddressOf VisibilityMonitorResponse
-                AddHandler CoreCallbackHandler.Label_AppliedEvent, AddressOf CmpntMstr2_Label_Applied_Response
+                AddHandler CoreCallbackHandler.StationItemsEvent, AddressOf OnComponentsReceived
+                AddHandler CoreCallbackHandler.VisibilityMonitorEvent, AddressOf OnVisibilityTagReceived
+                AddHandler CoreCallbackHandler.Label_AppliedEvent, AddressOf OnLabelApplied
                 AppLogger.LogMsg(LogLevel.Normal, "About to start the CLIENT CORE Thread...")
                 _core.Start()
             Catch ex As Exception
@@ -494,9 +527,9 @@ Partial Public Class FrmMain
                 If _core IsNot Nothing Then
                     RemoveHandler _core.ConnectionStatusChanged, AddressOf StatusChanged
                     RemoveHandler _core.AuthenticationChanged, AddressOf ClientAuth
-                    RemoveHandler CoreCallbackHandler.StationItemsEvent, AddressOf ComponentMstrResponse
-                    RemoveHandler CoreCallbackHandler.VisibilityMonitorEvent, AddressOf VisibilityMonitorResponse
-                    RemoveHandler CoreCallbackHandler.Label_AppliedEvent, AddressOf CmpntMstr2_Label_Applied_Response
+                    RemoveHandler CoreCallbackHandler.StationItemsEvent, AddressOf OnComponentsReceived
+                    RemoveHandler CoreCallbackHandler.VisibilityMonitorEvent, AddressOf OnVisibilityTagReceived
+                    RemoveHandler CoreCallbackHandler.Label_AppliedEvent, AddressOf OnLabelApplied
                     _core.ShutdownWithWait(2000)
                     ' This sleep holds the calling thread for 2.5 s on top of whatever
                     ' ShutdownWithWait(2000) takes, so closing the options screen pauses the UI
@@ -556,7 +589,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub StatusChanged(ByVal obj As Object, ByVal connected As Boolean)
-        If Not _scnFeature_Core.IsAllowed Then
+        If _scnFeature_Core.IsAllowed Then
             Try
                 If Me.InvokeRequired Then
                     BeginInvoke(New CoreClientControl.ConnectionStatusChangedDelegate(AddressOf StatusChanged), {obj, connected})

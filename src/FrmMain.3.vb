@@ -47,7 +47,7 @@ Partial Public Class FrmMain
                     ' the same bar code are discarded.
                     For Each item As ComponentMstr2 In assemblyList.ComponentList2
                         If Not distinctlist.Contains(item.AssblyBarCode) Then
-                            cmpntList2.Add(item)
+                            ComponentsNotOnOrder.Add(item)
                             distinctlist.Add(item.AssblyBarCode)
                         End If
                     Next
@@ -56,14 +56,14 @@ Partial Public Class FrmMain
                     ' The asset lookup runs only when the core client exists and is connected.
                     ' That client is created once the printer first reports connected, so a
                     ' load before then shows every component unprinted.
-                    If cbassClient IsNot Nothing AndAlso cbassClient.IsConnected Then
+                    If _core IsNot Nothing AndAlso _core.IsConnected Then
 
                         ' Assets are fetched only for the job of the first distinct component.
                         ' Components of other jobs in the same list find no asset.
-                        cbassClient.AssetMaster_GetByJobNbr(cmpntList2.Item(0).JobNbr, assetList)
+                        _core.AssetMaster_GetByJobNbr(ComponentsNotOnOrder.Item(0).JobNbr, assetList)
                     End If
-                    txtJobNum.Text = Me.cmpntList2.Item(0).JobNbr
-                    For Each cmpnt As ComponentMstr2 In cmpntList2
+                    txtJobNum.Text = Me.ComponentsNotOnOrder.Item(0).JobNbr
+                    For Each cmpnt As ComponentMstr2 In ComponentsNotOnOrder
                         ' The assembly suffix is the last character of the bar code. An empty
                         ' bar code makes Substring throw, and the Catch below then drops the
                         ' rest of the batch.
@@ -82,7 +82,7 @@ Partial Public Class FrmMain
                                 cmpnt.Type = 15
                             End If
                         End If
-                        Dim cmpnttyp As String = GetComponent(cmpnt.Type)
+                        Dim cmpnttyp As String = MapDinFromScan(cmpnt.Type)
                         ' The job number is split at the first dash, e.g. "1234-05" gives job
                         ' 1234 and block "05". A job number with no dash, or with a
                         ' non-numeric part before the dash, throws here.
@@ -91,7 +91,7 @@ Partial Public Class FrmMain
                         Dim jobno As Integer = CInt(cmpnt.JobNbr.Substring(0, dashIndex))
                         Dim blockno As String = cmpnt.JobNbr.Substring(dashIndex + 1, len - (dashIndex + 1))
 
-                        Dim cmp As dsComponentMstr.ComponentsMstrRow = componentmstr.ComponentsMstr.NewComponentsMstrRow()
+                        Dim cmp As dsComponentMstr.ComponentsMstrRow = thy_dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow()
                         ' Ids continue from tagSeq, which rises by one per component built, so
                         ' ids within one batch are consecutive.
                         cmp._Id = tagSeq + 1
@@ -187,9 +187,9 @@ Partial Public Class FrmMain
                             End If
                         Next
                         If Not newTag Then
-                            componentmstr.ComponentsMstr.AddComponentsMstrRow(cmp)
+                            thy_dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(cmp)
                             ' Each added row is accepted at once so it stays Unchanged.
-                            componentmstr.ComponentsMstr.AcceptChanges()
+                            thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         End If
                     Next
                     ' btnDic is keyed by the grid's current row index and records whether that
@@ -199,10 +199,10 @@ Partial Public Class FrmMain
                         Dim tagPtr As dsComponentMstr.ComponentsMstrRow = CType(CType(gvTags.GetRow(iGrdRow), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
 
                         If tagPtr.PrintedOff Then
-                            btnDic.Add(iGrdRow, True)
+                            thy_gvTags_selections.Add(iGrdRow, True)
 
                         Else
-                            btnDic.Add(iGrdRow, False)
+                            thy_gvTags_selections.Add(iGrdRow, False)
                         End If
 
                     Next
@@ -298,7 +298,7 @@ Partial Public Class FrmMain
                         GetTagtype = publishTag.TagType.ToString()
                     End If
 
-                    Dim newTag As dsTagData.TagDataRow = tagDataSet.TagData.NewTagDataRow()
+                    Dim newTag As dsTagData.TagDataRow = thy_dsTagData.TagData.NewTagDataRow()
                     newTag._Id = publishTag.GetHexString()
                     newTag.JobNbr = publishTag.JobNbr
                     newTag._Assembly = publishTag.AssemblyPrefix.ToString() & publishTag.AssemblySuffix
@@ -311,17 +311,14 @@ Partial Public Class FrmMain
                     newTag.Width = CDec(CType(publishTag.WidthIN + publishTag.Width32nd / 32.0, Double))
                     newTag.Width = Math.Round(newTag.Width, 4)
                     newTag.EndEdit()
-                    tagDataSet.TagData.AddTagDataRow(newTag)
-                    tagDataSet.TagData.AcceptChanges()
+                    thy_dsTagData.TagData.AddTagDataRow(newTag)
+                    thy_dsTagData.TagData.AcceptChanges()
                     gvTags.MoveLast()
                     ' lblTagCount.Tag holds the format string, with {0} for the count. The
                     ' label is then centred on the form, e.g. a form width of 800 and a label
                     ' width of 120 put it at 340.
                     lblTagCount.Text = String.Format(lblTagCount.Tag.ToString(), gvVisibTags.RowCount)
                     lblTagCount.Left = CInt((Me.Width() / 2) - (lblTagCount.Width / 2))
-                    newTag.EndEdit()
-                    DsTagData.TagData.AddTagDataRow(newTag)
-                    DsTagData.TagData.AcceptChanges()
                 End If
                 gvTags.RefreshData()
             End If
@@ -346,7 +343,7 @@ Partial Public Class FrmMain
                     If tagPtr.JobNbr = publishLabel.JobNbr And tagPtr._Assembly = publishLabel.AssemblyPrefix & publishLabel.AssemblySuffix And tagPtr.Component = publishLabel.Component Then
                         tagPtr.ScanSuccess = True
                         row.EndEdit()
-                        componentmstr.ComponentsMstr.AcceptChanges()
+                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                         Exit For
                     End If
@@ -370,7 +367,7 @@ Partial Public Class FrmMain
             ' Handlers are attached before Start so events raised as soon as the control
             ' starts are received.
             AddHandler mPrintControl.ConnectionStatusChanged, New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChange)
-            AddHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted)
+            AddHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted)
             AddHandler mPrintControl.PrintQueueEmpty, New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterQueueEmpty)
             AddHandler mPrintControl.StateChange, New PrinterControl.StateChangeDelegate(AddressOf OnPrinterStateChange)
 
@@ -388,7 +385,7 @@ Partial Public Class FrmMain
             '  Unsubscribe from PrintControl events and shut down the control.
             '----------------------------------------------------------------------------------
             RemoveHandler mPrintControl.ConnectionStatusChanged, New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChange)
-            RemoveHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted)
+            RemoveHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted)
             RemoveHandler mPrintControl.PrintQueueEmpty, New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterQueueEmpty)
             RemoveHandler mPrintControl.StateChange, New PrinterControl.StateChangeDelegate(AddressOf OnPrinterStateChange)
 
@@ -419,7 +416,7 @@ Partial Public Class FrmMain
             If Me.InvokeRequired Then
                 BeginInvoke(New PrinterControl.StateChangeDelegate(AddressOf OnPrinterStateChange), printerCtrl, printerState)
             Else
-
+                UpdateCtrlStateText(printerState)
             End If
         Catch ex As Exception
 
@@ -490,9 +487,9 @@ Partial Public Class FrmMain
                 bConnected = mPrintControl.IsConnected
                 ' The core client is created once, on the first connected update while none
                 ' exists, using the printer's serial number.
-                If mPrintControl.IsConnected And cbassClient Is Nothing Then
+                If mPrintControl.IsConnected And _core Is Nothing Then
 
-                    InitializeCbass(mPrintControl.PrinterSerialNbr)
+                    StationData_CoreConnect(mPrintControl.PrinterSerialNbr)
                 End If
             End If
 

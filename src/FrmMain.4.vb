@@ -32,14 +32,14 @@ Partial Public Class FrmMain
         Else
             Try
                 Dim xObs As New Observation(Now,
-                                            DorreLio128.TryConvertTagHexToEPCEncoding("30%lhpFr-" & MyUIDFilter.GetHexString),
+                                            DorreLio128.TryConvertTagHexToEPCEncoding("30%lhpFr-" & currentDorreLioTag.GetHexString),
                                             "", 1, 0L, App.Configuration.StationName,
                                             "Printed Label",
                                             Observation.ObservationType.UIDPrinted,
-                                            1, MyUIDFilter.FilterValue, 0.0, "", "")
+                                            1, currentDorreLioTag.FilterValue, 0.0, "", "")
 
-                xObs.TagType = MyUIDFilter.TagType
-                Dim wasSent As Boolean = MyCore.LogObservation(xObs)
+                xObs.TagType = currentDorreLioTag.TagType
+                Dim wasSent As Boolean = _core.LogObservation(xObs)
 
                 If wasSent Then
                     ' Pending indexes are lowered by one because the printed row at FromIndex is
@@ -49,23 +49,23 @@ Partial Public Class FrmMain
                         CheckedRowsInfo(i) -= 1
                     Next
 
-                    Dim ComponentMstrB As dsComponentMstr.ComponentsMstrRow = ComponentsData.ComponentsMstr.NewComponentsMstrRow
+                    Dim ComponentMstrB As dsComponentMstr.ComponentsMstrRow = thy_dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow
                     Dim ComponentMstrRB As dsComponentMstr.ComponentsMstrRow = DirectCast(gvTags.GetRow(FromIndex).Row, dsComponentMstr.ComponentsMstrRow)
                     ' The cloned ItemArray gives the new row its own copy of the field values.
                     ComponentMstrB.ItemArray = DirectCast(ComponentMstrRB.ItemArray.Clone, Object())
                     ' The copy takes the next id. For example, FromId 120 gives _Id "121" and
                     ' leaves FromId at 121.
-                    ComponentMstrB._Id = (FromId + 1).ToString
+                    ComponentMstrB._Id = (tagSeq + 1).ToString
                     ' The copy starts with no scan result and no print error.
                     ComponentMstrB.ScanSuccess = False
                     ComponentMstrB.ErrorPrint = False
-                    FromId += 1
-                    ComponentsData.ComponentsMstr.AddComponentsMstrRow(ComponentMstrB)
-                    ComponentsData.ComponentsMstr.AcceptChanges()
+                    tagSeq += 1
+                    thy_dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(ComponentMstrB)
+                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                     ' The code treats the last grid row as the copy just added and marks it
                     ' selected.
-                    CheckBoxes(gvTags.RowCount - 1) = True
+                    thy_gvTags_selections(gvTags.RowCount - 1) = True
                     gvTags.SetRowCellValue(gvTags.RowCount - 1, "img", My.Resources.apply_32x32)
                     gvTags.SetRowCellValue(gvTags.RowCount - 1, "Select", True)
 
@@ -74,16 +74,16 @@ Partial Public Class FrmMain
                     ' The printed row was just deleted, so later rows moved up one place. The
                     ' flags are rebuilt from the Select column so keys again run 0 to RowCount -
                     ' 1.
-                    CheckBoxes.Clear()
+                    thy_gvTags_selections.Clear()
                     For i As Integer = 0 To gvTags.RowCount - 1
                         If gvTags.GetRowCellValue(i, "Select") = True Then
-                            CheckBoxes.Add(i, True)
+                            thy_gvTags_selections.Add(i, True)
                             gvTags.SetRowCellValue(i, "img", My.Resources.apply_32x32)
                         Else
-                            CheckBoxes.Add(i, False)
+                            thy_gvTags_selections.Add(i, False)
                         End If
                     Next
-                    ComponentsData.ComponentsMstr.AcceptChanges()
+                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                 Else
                     ' When logging fails, the row is flagged and kept in place, so the operator
@@ -93,7 +93,7 @@ Partial Public Class FrmMain
                     If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                         RowR.ErrorPrint = True
                         r.EndEdit()
-                        ComponentsData.ComponentsMstr.AcceptChanges()
+                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         ErrorsFound += 1
                     End If
 
@@ -128,7 +128,7 @@ Partial Public Class FrmMain
                     If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                         RowR.ErrorPrint = True
                         r.EndEdit()
-                        ComponentsData.ComponentsMstr.AcceptChanges()
+                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         ErrorsFound += 1
                         If CheckedRowsInfo.Count > 0 Then
                             CheckedRowsInfo.RemoveAt(0)                        'Index of item just sent to print
@@ -188,8 +188,8 @@ Partial Public Class FrmMain
             Dim ComponentMstrR As dsComponentMstr.ComponentsMstrRow = DirectCast(DirectCast(gvTags.GetRow(iRowIndex), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
 
             'Find Line with 3 Info's and Print Labels for each line containing Component.
-            If SeqObject.Count > 0 Then
-                For Each myComponent As ComponentMstr2 In SeqObject
+            If ComponentsNotOnOrder.Count > 0 Then
+                For Each myComponent As ComponentMstr2 In ComponentsNotOnOrder
                     ' The key is job number, assembly number, the last character of the assembly
                     ' barcode, then assembly number again. It is compared with the row's JobNbr,
                     ' _Assembly and Component. An empty AssblyBarCode makes Substring throw, and
@@ -197,21 +197,21 @@ Partial Public Class FrmMain
                     If myComponent.JobNbr & myComponent.AssblyNum & myComponent.AssblyBarCode.Substring(myComponent.AssblyBarCode.Length - 1) & myComponent.AssblyNum =
                        ComponentMstrR.JobNbr & ComponentMstrR._Assembly & ComponentMstrR.Component Then
                         'for each matched assembly barcode, create a print tag
-                        If PrintEpcTag(myComponent) Then
-                            If MyUIDFilter IsNot Nothing And MyPrinter.IsConnected Then
+                        If CreateDorreLio128Tag(myComponent) Then
+                            If currentDorreLioTag IsNot Nothing And mPrintControl.IsConnected Then
                                 ' This is stored before sending so LabelPrinted knows which row to
                                 ' copy or flag.
                                 FromIndex = iRowIndex
                                 SetPrinter(myComponent.Type) 'CompInfo
-                                Dim EpcFormat As String = "30%" & MyUIDFilter.GetHexString
+                                Dim EpcFormat As String = "30%" & currentDorreLioTag.GetHexString
                                 ' Whole inches plus 32nds, cut to four decimals. For example, 30
                                 ' and 5 give "30.1562", and 30 and 0 give "30.0".
-                                Dim HeightInches As String = (MyUIDFilter.HeightIN + (MyUIDFilter.Height32nd / 32)).ToString
+                                Dim HeightInches As String = (currentDorreLioTag.HeightIN + (currentDorreLioTag.Height32nd / 32)).ToString
                                 If Not HeightInches.Contains(".") Then HeightInches &= ".0"
                                 If HeightInches.Substring(HeightInches.IndexOf(".")).Length > 4 Then
                                     HeightInches = HeightInches.Substring(0, HeightInches.IndexOf(".") + 5)
                                 End If
-                                Dim ThicknessInches As String = (MyUIDFilter.WidthIN + (MyUIDFilter.Width32nd / 32)).ToString
+                                Dim ThicknessInches As String = (currentDorreLioTag.WidthIN + (currentDorreLioTag.Width32nd / 32)).ToString
                                 If Not ThicknessInches.Contains(".") Then ThicknessInches &= ".0"
                                 If ThicknessInches.Substring(ThicknessInches.IndexOf(".")).Length > 4 Then
                                     ThicknessInches = ThicknessInches.Substring(0, ThicknessInches.IndexOf(".") + 5)
@@ -229,7 +229,7 @@ Partial Public Class FrmMain
                                                                                     "",
                                                                                     EpcFormat)
                                 AppLogger.LogMsg(LogLevel.Info, "printer1.SendLabelFormat {0}", Lines)
-                                MyPrinter.SendLabelFormat(Lines)
+                                mPrintControl.SendLabelFormat(Lines)
 
                                 ' At most one label is sent per call, for the first matching
                                 ' component.
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
                 If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                     RowR.ErrorPrint = True
                     r.EndEdit()
-                    ComponentsData.ComponentsMstr.AcceptChanges()
+                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                     ErrorsFound += 1
                     If CheckedRowsInfo.Count > 0 Then
                         CheckedRowsInfo.RemoveAt(0)                        'Index of item just sent to print
@@ -273,6 +273,11 @@ Partial Public Class FrmMain
             End Try
         End Try
 
+    End Sub
+
+    'Every component type prints with the same printer setup; the type is only logged.
+    Private Sub SetPrinter(ByVal componentType As String)
+        AppLogger.LogMsg(LogLevel.Verbose, "SetPrinter: component type {0}", componentType)
     End Sub
 
     Private Sub SetControls()

@@ -260,13 +260,13 @@ Partial Class FrmMain
         '
         Me.col_Id.AppearanceCell.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.col_Id.AppearanceCell.Options.UseFont = True
-        Me.col_Id.FieldName = "col_Id"
+        Me.col_Id.FieldName = "_Id"
         Me.col_Id.Name = "col_Id"
         '
         'colJobNbr
         '
         Me.colJobNbr.Caption = " Job#"
-        Me.colJobNbr.FieldName = "com_JobNumber"
+        Me.colJobNbr.FieldName = "JobNbr"
         Me.colJobNbr.Name = "colJobNbr"
         Me.colJobNbr.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         '
@@ -277,7 +277,7 @@ Partial Class FrmMain
         Me.colJobName.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.colJobName.AppearanceHeader.Options.UseFont = True
         Me.colJobName.Caption = "Order #"
-        Me.colJobName.FieldName = "com_JobName"
+        Me.colJobName.FieldName = "JobName"
         Me.colJobName.Name = "colJobName"
         Me.colJobName.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.colJobName.Visible = True
@@ -296,7 +296,7 @@ Partial Class FrmMain
         Me.colStyleDesc.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.colStyleDesc.AppearanceHeader.Options.UseFont = True
         Me.colStyleDesc.Caption = "Style"
-        Me.colStyleDesc.FieldName = "com_StyleDesc"
+        Me.colStyleDesc.FieldName = "StyleDesc"
         Me.colStyleDesc.Name = "colStyleDesc"
         Me.colStyleDesc.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.colStyleDesc.Visible = True
@@ -305,7 +305,7 @@ Partial Class FrmMain
         '
         'colColorCode
         '
-        Me.colColorCode.FieldName = "com_ColorCode"
+        Me.colColorCode.FieldName = "ColorCode"
         Me.colColorCode.Name = "colColorCode"
         '
         'colColorDesc
@@ -315,7 +315,7 @@ Partial Class FrmMain
         Me.colColorDesc.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.colColorDesc.AppearanceHeader.Options.UseFont = True
         Me.colColorDesc.Caption = "Color"
-        Me.colColorDesc.FieldName = "com_ColorDesc"
+        Me.colColorDesc.FieldName = "ColorDesc"
         Me.colColorDesc.Name = "colColorDesc"
         Me.colColorDesc.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.colColorDesc.Visible = True
@@ -351,7 +351,7 @@ Partial Class FrmMain
         Me.colAssembly.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.colAssembly.AppearanceHeader.Options.UseFont = True
         Me.colAssembly.Caption = "Assembly"
-        Me.colAssembly.FieldName = "Assembly"
+        Me.colAssembly.FieldName = "_Assembly"
         Me.colAssembly.Name = "colAssembly"
         Me.colAssembly.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.colAssembly.Visible = True
@@ -365,7 +365,7 @@ Partial Class FrmMain
         Me.GridColumn4.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.GridColumn4.AppearanceHeader.Options.UseFont = True
         Me.GridColumn4.Caption = "Location"
-        Me.GridColumn4.FieldName = "Location"
+        Me.GridColumn4.FieldName = "Component"
         Me.GridColumn4.Name = "GridColumn4"
         Me.GridColumn4.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.GridColumn4.Visible = True
@@ -390,7 +390,7 @@ Partial Class FrmMain
         Me.colCabinet.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.colCabinet.AppearanceHeader.Options.UseFont = True
         Me.colCabinet.Caption = "Cab#"
-        Me.colCabinet.FieldName = "Cab#"
+        Me.colCabinet.FieldName = "Cabinet"
         Me.colCabinet.Name = "colCabinet"
         '
         'colCabinetHeight
@@ -400,7 +400,7 @@ Partial Class FrmMain
         '
         'colCabinetWidth
         '
-        Me.colCabinetWidth.FieldName = "Width2"
+        Me.colCabinetWidth.FieldName = "CabinetWidth"
         Me.colCabinetWidth.Name = "colCabinetWidth"
         '
         'GridColumn5
@@ -410,7 +410,7 @@ Partial Class FrmMain
         Me.GridColumn5.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.GridColumn5.AppearanceHeader.Options.UseFont = True
         Me.GridColumn5.Caption = "Barcode Data"
-        Me.GridColumn5.FieldName = "Barcode Data"
+        Me.GridColumn5.FieldName = "Type"
         Me.GridColumn5.Name = "GridColumn5"
         Me.GridColumn5.Visible = True
         Me.GridColumn5.VisibleIndex = 6
@@ -419,19 +419,19 @@ Partial Class FrmMain
         'colPrintedOff
         '
         Me.colPrintedOff.Caption = "Printed Off"
-        Me.colPrintedOff.FieldName = "com_PrintedOff"
+        Me.colPrintedOff.FieldName = "PrintedOff"
         Me.colPrintedOff.Name = "colPrintedOff"
         '
         'colScanSuccess
         '
         Me.colScanSuccess.Caption = "Scan Success"
-        Me.colScanSuccess.FieldName = "com_ScanSuccess"
+        Me.colScanSuccess.FieldName = "ScanSuccess"
         Me.colScanSuccess.Name = "colScanSuccess"
         '
         'colErrorPrint
         '
         Me.colErrorPrint.Caption = "Error Print"
-        Me.colErrorPrint.FieldName = "com_ErrorPrint"
+        Me.colErrorPrint.FieldName = "ErrorPrint"
         Me.colErrorPrint.Name = "colErrorPrint"
         '
         'ComponentMstrBindingSource
@@ -448,7 +448,7 @@ Partial Class FrmMain
         Me.lblScannerStatus.Name = "lblScannerStatus"
         Me.lblScannerStatus.Size = New System.Drawing.Size(138, 50)
         Me.lblScannerStatus.TabIndex = 156
-        Me.lblScannerStatus.Tag = "btnScanner"
+        Me.lblScannerStatus.Tag = "Scanner: {0}"
         Me.lblScannerStatus.Text = "Scanner"
         Me.lblScannerStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblScannerStatus.Visible = False
@@ -475,7 +475,7 @@ Partial Class FrmMain
         Me.lblCoreStatus.Name = "lblCoreStatus"
         Me.lblCoreStatus.Size = New System.Drawing.Size(138, 50)
         Me.lblCoreStatus.TabIndex = 155
-        Me.lblCoreStatus.Tag = "btnJobInfo"
+        Me.lblCoreStatus.Tag = "Core: {0}"
         Me.lblCoreStatus.Text = "Core"
         Me.lblCoreStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -558,7 +558,7 @@ Partial Class FrmMain
         Me.lblTagCount.Name = "lblTagCount"
         Me.lblTagCount.Size = New System.Drawing.Size(368, 51)
         Me.lblTagCount.TabIndex = 157
-        Me.lblTagCount.Tag = ""
+        Me.lblTagCount.Tag = "Tag Count: {0}"
         Me.lblTagCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnClear
@@ -619,7 +619,7 @@ Partial Class FrmMain
         '
         Me.GridColumn6.AppearanceCell.Font = New System.Drawing.Font("Tahoma", 12.0!)
         Me.GridColumn6.AppearanceCell.Options.UseFont = True
-        Me.GridColumn6.FieldName = "col_Id"
+        Me.GridColumn6.FieldName = "_Id"
         Me.GridColumn6.Name = "GridColumn6"
         '
         'GridColumn7
@@ -629,7 +629,7 @@ Partial Class FrmMain
         Me.GridColumn7.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn7.AppearanceHeader.Options.UseFont = True
         Me.GridColumn7.Caption = "Order #"
-        Me.GridColumn7.FieldName = "com_JobNumber"
+        Me.GridColumn7.FieldName = "JobNbr"
         Me.GridColumn7.Name = "GridColumn7"
         Me.GridColumn7.Visible = True
         Me.GridColumn7.VisibleIndex = 0
@@ -642,7 +642,7 @@ Partial Class FrmMain
         Me.GridColumn8.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn8.AppearanceHeader.Options.UseFont = True
         Me.GridColumn8.Caption = "Assembly"
-        Me.GridColumn8.FieldName = "Assembly"
+        Me.GridColumn8.FieldName = "_Assembly"
         Me.GridColumn8.MinWidth = 19
         Me.GridColumn8.Name = "GridColumn8"
         Me.GridColumn8.Visible = True
@@ -656,7 +656,7 @@ Partial Class FrmMain
         Me.colComponent.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.colComponent.AppearanceHeader.Options.UseFont = True
         Me.colComponent.Caption = "Location"
-        Me.colComponent.FieldName = "Location"
+        Me.colComponent.FieldName = "Component"
         Me.colComponent.MinWidth = 19
         Me.colComponent.Name = "colComponent"
         Me.colComponent.Visible = True
@@ -670,7 +670,7 @@ Partial Class FrmMain
         Me.colType.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.colType.AppearanceHeader.Options.UseFont = True
         Me.colType.Caption = "Barcode Data"
-        Me.colType.FieldName = "Barcode Data"
+        Me.colType.FieldName = "Type"
         Me.colType.Name = "colType"
         Me.colType.Visible = True
         Me.colType.VisibleIndex = 3

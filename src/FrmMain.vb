@@ -102,7 +102,7 @@ Partial Public Class FrmMain
 
             'The "Printed Off" column gets its data from CustomUnboundColumnData
             AddHandler gvTags.CustomUnboundColumnData, AddressOf gvTags_CustomUnboundColumnData
-            AddHandler gvTags.RowStyle, AddressOf gvTags_RowCellStyle
+            AddHandler gvTags.RowStyle, AddressOf gvTags_RowStyle
             AddHandler gvTags.RowClick, AddressOf gvTags_RowClick
 
             If App.Configuration.VerboseLoggingEnabled Then
@@ -135,8 +135,8 @@ Partial Public Class FrmMain
     Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
         MyBase.OnFormClosing(e)
 
-        SaveLog()
-        StopScanner()
+        SaveWindowState()
+        DevCtrl_BarCodeScanner_Disconnect()
 
         ' Matches by process name only, so any chromedriver without a window title is ended,
         ' whichever program started it.
@@ -214,6 +214,12 @@ Partial Public Class FrmMain
 
     Private Sub LoadControls()
 
+    End Sub
+
+    'Starts the printer control and the bar code scanner
+    Private Sub LoadSiComponent()
+        StartPrintControl()
+        DevCtrl_BarCodeScanner_Connect()
     End Sub
 
     ''' <summary>

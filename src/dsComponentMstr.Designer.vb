@@ -271,6 +271,12 @@ Partial Public Class dsComponentMstr
         
         Private columnErrorPrint As Global.System.Data.DataColumn
         
+        Private columnAcct As Global.System.Data.DataColumn
+        
+        Private columnWO As Global.System.Data.DataColumn
+        
+        Private columnWITInfo As Global.System.Data.DataColumn
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public Sub New()
@@ -441,6 +447,30 @@ Partial Public Class dsComponentMstr
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property AcctColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAcct
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property WOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnWO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property WITInfoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnWITInfo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -527,6 +557,9 @@ Partial Public Class dsComponentMstr
             Me.columnJobName = MyBase.Columns("JobName")
             Me.columnScanSuccess = MyBase.Columns("ScanSuccess")
             Me.columnErrorPrint = MyBase.Columns("ErrorPrint")
+            Me.columnAcct = MyBase.Columns("Acct")
+            Me.columnWO = MyBase.Columns("WO")
+            Me.columnWITInfo = MyBase.Columns("WITInfo")
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -573,6 +606,12 @@ Partial Public Class dsComponentMstr
             MyBase.Columns.Add(Me.columnScanSuccess)
             Me.columnErrorPrint = New Global.System.Data.DataColumn("ErrorPrint", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnErrorPrint)
+            Me.columnAcct = New Global.System.Data.DataColumn("Acct", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAcct)
+            Me.columnWO = New Global.System.Data.DataColumn("WO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnWO)
+            Me.columnWITInfo = New Global.System.Data.DataColumn("WITInfo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnWITInfo)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.column_Id}, true))
             Me.column_Id.AutoIncrementSeed = -1
             Me.column_Id.AutoIncrementStep = -1
@@ -999,6 +1038,51 @@ Partial Public Class dsComponentMstr
             End Get
             Set
                 Me(Me.tableComponentsMstr.ErrorPrintColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property Acct() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableComponentsMstr.AcctColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Acct' in table 'ComponentsMstr' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableComponentsMstr.AcctColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property WO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableComponentsMstr.WOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'WO' in table 'ComponentsMstr' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableComponentsMstr.WOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property WITInfo() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableComponentsMstr.WITInfoColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'WITInfo' in table 'ComponentsMstr' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableComponentsMstr.WITInfoColumn) = value
             End Set
         End Property
         
