@@ -101,6 +101,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 mGrid = value
                 AddHandler value.Grid.CellFormatting, AddressOf FormatCell
                 AddHandler value.Grid.CellMouseClick, AddressOf CellClick
+                AddHandler value.Grid.CellMouseDoubleClick, AddressOf CellClick
                 LayoutColumns()
             End Set
         End Property
@@ -181,9 +182,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub FormatCell(sender As Object, e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex < 0 OrElse e.RowIndex >= RowCount Then Return
             Dim c As GridColumn = mGrid.Grid.Columns(e.ColumnIndex).Tag
-            If c.UnboundType <> UnboundColumnType.Bound Then e.Value = UnboundValue(c, e.RowIndex, Nothing, True)
+            ' A handler that throws while painting would leave the grid drawn as a red cross
+            ' under Mono; such a cell stays empty / uncoloured instead.
+            If c.UnboundType <> UnboundColumnType.Bound Then
+                Try
+                    e.Value = UnboundValue(c, e.RowIndex, Nothing, True)
+                Catch ex As Exception
+                    e.Value = Nothing
+                End Try
+            End If
             Dim st As New RowStyleEventArgs(e.RowIndex)
-            RaiseEvent RowStyle(Me, st)
+            Try
+                RaiseEvent RowStyle(Me, st)
+            Catch ex As Exception
+            End Try
             Dim selected As Boolean = mSel.Contains(e.RowIndex)
             Dim back As Color = If(selected, SystemColors.Highlight, e.CellStyle.BackColor)
             Dim fore As Color = If(selected, SystemColors.HighlightText, e.CellStyle.ForeColor)

@@ -18,88 +18,54 @@ Namespace CabineTRACK.DorreLio.TagStructure
         Private Shared ReadOnly Bits() As Integer = {3, 3, 4, 10, 10, 8, 6, 8, 6, 20, 7, 8, 14, 7, 14}
         Private Shared ReadOnly Names() As String = {"header", "filterValue", "tagType", "colorCode", "style", "heightIN", "height32nd",
             "widthIN", "width32nd", "jobNbr", "department", "lineNbr", "assemblyNbr", "vendorPalletId", "component"}
-        Private ReadOnly _v() As Integer   ' field values in layout order
+        Private ReadOnly _job As Integer, _department As String, _line As Integer
+
+        Public ReadOnly Property FilterValue As FilterValues
+        Public ReadOnly Property TagType As Integer
+        Public ReadOnly Property ColorCode As Integer
+        Public ReadOnly Property Style As Integer
+        Public ReadOnly Property HeightIN As Integer
+        Public ReadOnly Property Height32nd As Integer
+        Public ReadOnly Property WidthIN As Integer
+        Public ReadOnly Property Width32nd As Integer
+        Public ReadOnly Property AssemblyPrefix As Integer
+        Public ReadOnly Property AssemblySuffix As String
+        Public ReadOnly Property Component As Integer
+
+        ' job "-" department line, e.g. "12345-B7" or "24018-12".
+        Public ReadOnly Property JobNbr As String
+            Get
+                Return _job & "-" & _department & _line
+            End Get
+        End Property
 
         ' heightIN / widthIN keep only the whole inches (truncated). A value that does not fit its bits throws.
         Public Sub New(filterValue As FilterValues, tagType As Integer, colorCode As Integer, style As Integer,
                        heightIN As Double, height32nd As Integer, widthIN As Double, width32nd As Integer,
                        jobNbr As Integer, department As String, lineNbr As Integer, assemblyNbr As Integer,
                        vendorPalletId As String, component As Integer)
-            _v = {HEADER, filterValue, tagType, colorCode, style, CInt(Math.Truncate(heightIN)), height32nd,
-                  CInt(Math.Truncate(widthIN)), width32nd, jobNbr, CharCode(department), lineNbr, assemblyNbr,
-                  CharCode(vendorPalletId), component}
+            Me.FilterValue = filterValue : Me.TagType = tagType : Me.ColorCode = colorCode : Me.Style = style
+            Me.HeightIN = CInt(Math.Truncate(heightIN)) : Me.Height32nd = height32nd
+            Me.WidthIN = CInt(Math.Truncate(widthIN)) : Me.Width32nd = width32nd
+            _job = jobNbr : _department = If(department, "") : _line = lineNbr
+            AssemblyPrefix = assemblyNbr : AssemblySuffix = If(vendorPalletId, "") : Me.Component = component
+            Dim v = Fields()
             For i = 0 To Bits.Length - 1
-                If _v(i) < 0 OrElse _v(i) >= (1 << Bits(i)) Then Throw New ArgumentOutOfRangeException(Names(i))
+                If v(i) < 0 OrElse v(i) >= (1 << Bits(i)) Then Throw New ArgumentOutOfRangeException(Names(i))
             Next
         End Sub
 
-        Public ReadOnly Property FilterValue As FilterValues
-            Get
-                Return CType(_v(1), FilterValues)
-            End Get
-        End Property
-        Public ReadOnly Property TagType As Integer
-            Get
-                Return _v(2)
-            End Get
-        End Property
-        Public ReadOnly Property ColorCode As Integer
-            Get
-                Return _v(3)
-            End Get
-        End Property
-        Public ReadOnly Property Style As Integer
-            Get
-                Return _v(4)
-            End Get
-        End Property
-        Public ReadOnly Property HeightIN As Integer
-            Get
-                Return _v(5)
-            End Get
-        End Property
-        Public ReadOnly Property Height32nd As Integer
-            Get
-                Return _v(6)
-            End Get
-        End Property
-        Public ReadOnly Property WidthIN As Integer
-            Get
-                Return _v(7)
-            End Get
-        End Property
-        Public ReadOnly Property Width32nd As Integer
-            Get
-                Return _v(8)
-            End Get
-        End Property
-        ' job "-" department line, e.g. "12345-B7" or "24018-12".
-        Public ReadOnly Property JobNbr As String
-            Get
-                Return _v(9) & "-" & CharText(_v(10)) & _v(11)
-            End Get
-        End Property
-        Public ReadOnly Property AssemblyPrefix As Integer
-            Get
-                Return _v(12)
-            End Get
-        End Property
-        Public ReadOnly Property AssemblySuffix As String
-            Get
-                Return CharText(_v(13))
-            End Get
-        End Property
-        Public ReadOnly Property Component As Integer
-            Get
-                Return _v(14)
-            End Get
-        End Property
+        ' Field values in layout order.
+        Private Function Fields() As Integer()
+            Return {HEADER, FilterValue, TagType, ColorCode, Style, HeightIN, Height32nd, WidthIN, Width32nd,
+                    _job, CharCode(_department), _line, AssemblyPrefix, CharCode(AssemblySuffix), Component}
+        End Function
 
         ' The 128 bits as 32 upper-case hex digits.
         Public Function GetHexString() As String
-            Dim b As New StringBuilder
+            Dim v = Fields(), b As New StringBuilder
             For i = 0 To Bits.Length - 1
-                b.Append(Convert.ToString(_v(i), 2).PadLeft(Bits(i), "0"c))
+                b.Append(Convert.ToString(v(i), 2).PadLeft(Bits(i), "0"c))
             Next
             Dim hex As New StringBuilder
             For i = 0 To 127 Step 4
@@ -131,8 +97,7 @@ Namespace CabineTRACK.DorreLio.TagStructure
 
         ' "" -> 0, one character -> its code, anything longer -> -1 (fails the range check).
         Private Shared Function CharCode(s As String) As Integer
-            If String.IsNullOrEmpty(s) Then Return 0
-            Return If(s.Length = 1, AscW(s(0)), -1)
+            Return If(s = "", 0, If(s.Length = 1, AscW(s(0)), -1))
         End Function
 
         Private Shared Function CharText(code As Integer) As String

@@ -24,7 +24,7 @@ Namespace RenleTro.Logger
             Me.Level = level
         End Sub
 
-        Public Function Accepts(msgLevel As LogLevel) As Boolean
+        Friend Function Accepts(msgLevel As LogLevel) As Boolean
             Return msgLevel >= Level
         End Function
 
