@@ -159,6 +159,7 @@ Public Class JobTests
         Dim row As DataRowView = CType(frm.gvVisibTags.GetRow(0), DataRowView)
         Assert.That({row("JobNbr"), row("_Assembly"), row("Component"), row("Type"), row("Height"), row("Width")},
                     [Is].EqualTo(New Object() {"31001-A5", "4R", 4, "F", 30.25D, 12.5D}))
+        frm.tabMain.SelectedTabPage = frm.tabVisibility
         frm.btnClear.PerformClick()
         Assert.That(frm.gvVisibTags.RowCount, [Is].EqualTo(0))
         Assert.That(frm.lblTagCount.Text, [Is].EqualTo("Tag Count: 0"))
@@ -231,7 +232,8 @@ Public Class JobTests
         Wait(500)
         Assert.That(frm.gvTags.RowCount, [Is].EqualTo(0))
         StopMain(frm)
-        App.Configuration.Read()
+        Dim saved As String = IO.File.ReadAllText(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+        Assert.That(saved, Does.Contain("<add key=""Bounds"" value=""40, 30, 900, 700"" />"))
         frm = New FrmMain()
         Assert.That(frm.Bounds, [Is].EqualTo(New Rectangle(40, 30, 900, 700)))
         frm.Show()

@@ -111,11 +111,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits EventArgs
         Public ReadOnly Property Column As Columns.GridColumn
         Public ReadOnly Property ListSourceRowIndex As Integer
-        Public ReadOnly Property IsGetData As Boolean
+        Public ReadOnly Property IsGetData As Boolean = True
         Public Property Value As Object
 
-        Public Sub New(column As Columns.GridColumn, row As Integer, value As Object, isGet As Boolean)
-            Me.Column = column : ListSourceRowIndex = row : Me.Value = value : IsGetData = isGet
+        Public Sub New(column As Columns.GridColumn, row As Integer)
+            Me.Column = column : ListSourceRowIndex = row
         End Sub
     End Class
 End Namespace
@@ -150,13 +150,17 @@ Namespace DevExpress.XtraGrid.Columns
         End Function
     End Class
 
-    ' A grid column; changing what it shows lays out the view's columns again.
+    ' A grid column. Its settings take effect when the view lays out its columns (EndInit,
+    ' binding, adding columns); Visible, UnboundType and ColumnEdit lay them out at once.
     Public Class GridColumn
         Friend View As GridView
-        Private mField As String = "", mCaption As String = "", mVisible As Boolean, mIndex As Integer = -1
-        Private mWidth As Integer = 75, mUnbound As UnboundColumnType, mEdit As RepositoryItemPictureEdit
+        Private mVisible As Boolean, mUnbound As UnboundColumnType, mEdit As RepositoryItemPictureEdit
 
         Public Property Name As String
+        Public Property FieldName As String = ""
+        Public Property Caption As String = ""
+        Public Property VisibleIndex As Integer = -1
+        Public Property Width As Integer = 75
         Public Property MinWidth As Integer
         Public ReadOnly Property AppearanceCell As New AppearanceObject
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
@@ -166,48 +170,12 @@ Namespace DevExpress.XtraGrid.Columns
             If View IsNot Nothing Then View.LayoutColumns()
         End Sub
 
-        Public Property FieldName As String
-            Get
-                Return mField
-            End Get
-            Set(value As String)
-                mField = value : Changed()
-            End Set
-        End Property
-
-        Public Property Caption As String
-            Get
-                Return mCaption
-            End Get
-            Set(value As String)
-                mCaption = value : Changed()
-            End Set
-        End Property
-
         Public Property Visible As Boolean
             Get
                 Return mVisible
             End Get
             Set(value As Boolean)
                 mVisible = value : Changed()
-            End Set
-        End Property
-
-        Public Property VisibleIndex As Integer
-            Get
-                Return mIndex
-            End Get
-            Set(value As Integer)
-                mIndex = value : Changed()
-            End Set
-        End Property
-
-        Public Property Width As Integer
-            Get
-                Return mWidth
-            End Get
-            Set(value As Integer)
-                mWidth = value : Changed()
             End Set
         End Property
 

@@ -66,10 +66,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
     End Class
 
-    ' Rows are handled by their position in the bound DataView. Selection is the view's own
-    ' set of handles (a click toggles a row when MultiSelect is on); the DataGridView's own
-    ' selection is not used. Unbound cells and row colours are asked for while cells are
-    ' formatted for painting.
+    ' Row handles are positions in the bound DataView. Selection is the view's own set of
+    ' handles (a click toggles a row when MultiSelect is on). Unbound cells and row colours
+    ' are asked for while cells are formatted for painting.
     Public Class GridView
         Inherits BaseView
         Implements ISupportInitialize
@@ -142,6 +141,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.FillWeight = c.Width
                 dc.SortMode = If(c.OptionsColumn.AllowSort = DefaultBoolean.False, DataGridViewColumnSortMode.NotSortable, DataGridViewColumnSortMode.Automatic)
                 dc.DefaultCellStyle.Font = c.AppearanceCell.GetFont(g.Font)
+                ' Rows grow to their cell font, as the grid's rows do; Mono draws no text that does not fit.
+                If RowHeight <= 0 Then g.RowTemplate.Height = Math.Max(g.RowTemplate.Height, dc.DefaultCellStyle.Font.Height + 8)
                 If c.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near Then dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 dc.HeaderCell.Style.Font = c.AppearanceHeader.GetFont(If(headerFont, g.Font))
                 g.Columns.Add(dc)
@@ -167,8 +168,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mSel.UnionWith(moved.Select(Function(h) h + by))
         End Sub
 
-        Private Function UnboundValue(c As GridColumn, row As Integer, value As Object, isGet As Boolean) As Object
-            Dim e As New CustomColumnDataEventArgs(c, row, value, isGet)
+        Private Function UnboundValue(c As GridColumn, row As Integer) As Object
+            Dim e As New CustomColumnDataEventArgs(c, row)
             RaiseEvent CustomUnboundColumnData(Me, e)
             Return e.Value
         End Function
@@ -186,7 +187,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ' under Mono; such a cell stays empty / uncoloured instead.
             If c.UnboundType <> UnboundColumnType.Bound Then
                 Try
-                    e.Value = UnboundValue(c, e.RowIndex, Nothing, True)
+                    e.Value = UnboundValue(c, e.RowIndex)
                 Catch ex As Exception
                     e.Value = Nothing
                 End Try
@@ -238,18 +239,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If r Is Nothing Then Return Nothing
             If r.Row.Table.Columns.Contains(fieldName) Then Return r(fieldName)
             Dim c = UnboundColumn(fieldName)
-            Return If(c Is Nothing, Nothing, UnboundValue(c, rowHandle, Nothing, True))
+            Return If(c Is Nothing, Nothing, UnboundValue(c, rowHandle))
         End Function
 
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             Dim r As DataRowView = GetRow(rowHandle)
-            If r Is Nothing Then Return
-            If r.Row.Table.Columns.Contains(fieldName) Then
-                r.Row(fieldName) = If(value, DBNull.Value)
-            ElseIf UnboundColumn(fieldName) IsNot Nothing Then
-                UnboundValue(UnboundColumn(fieldName), rowHandle, value, False)
-                RefreshData()
-            End If
+            If r IsNot Nothing AndAlso r.Row.Table.Columns.Contains(fieldName) Then r.Row(fieldName) = If(value, DBNull.Value)
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
