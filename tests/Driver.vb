@@ -72,14 +72,19 @@ Friend Module Driver
         CallPrivate(frm.txtJobNum, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
+    'The tests' job of five distinct components, in the grid.
+    Friend Sub LoadJob(ByVal frm As FrmMain)
+        Search(frm, "31001-A5")
+        Pump(Function() frm.gvTags.RowCount = 5)
+    End Sub
+
     Friend Function Cell(ByVal frm As FrmMain, ByVal row As Integer, ByVal field As String) As String
         Return CStr(frm.gvTags.GetRowCellValue(row, field))
     End Function
 
-    'The colour that the grid paints in the first visible cell of a row.
+    'The colour that the grid paints in a row's job name cell.
     Friend Function RowColor(ByVal frm As FrmMain, ByVal row As Integer) As Color
         Dim grid As DataGridView = CType(frm.gcTags.Controls(0), DataGridView)
-        Dim col As Integer = frm.colJobName.VisibleIndex + 1
         Dim r As Rectangle = grid.GetCellDisplayRectangle(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.HeaderText = frm.colJobName.Caption).Index, row, False)
         Using bmp As New Bitmap(grid.Width, grid.Height)
             grid.DrawToBitmap(bmp, New Rectangle(0, 0, grid.Width, grid.Height))

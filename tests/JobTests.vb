@@ -90,8 +90,7 @@ Public Class JobTests
 
     <Test>
     Public Sub Job05_SelectAllAndUnselectAll()
-        Search(frm, "31001-A5")
-        Pump(Function() frm.gvTags.RowCount = 5)
+        LoadJob(frm)
         frm.btnSelectAll.PerformClick()
         Assert.That(frm.gvTags.SelectedRowsCount, [Is].EqualTo(5))
         Assert.That(frm.btnSelectAll.Text, [Is].EqualTo("Unselect All"))
@@ -103,8 +102,7 @@ Public Class JobTests
 
     <Test>
     Public Sub Job06_PrintSelectedRowsInOrderAndLogThem()
-        Search(frm, "31001-A5")
-        Pump(Function() frm.gvTags.RowCount = 5)
+        LoadJob(frm)
         Dim ids = Enumerable.Range(0, 5).Select(Function(i) Cell(frm, i, "_Id")).ToList()
         frm.btnSelectAll.PerformClick()
         frm.btnSendToPrinter.PerformClick()
@@ -120,8 +118,7 @@ Public Class JobTests
 
     <Test>
     Public Sub Job07_LabelAppliedMarksRowScanned()
-        Search(frm, "31001-A5")
-        Pump(Function() frm.gvTags.RowCount = 5)
+        LoadJob(frm)
         frm.btnSelectAll.PerformClick()
         frm.gvTags.UnselectRow(1) : frm.gvTags.UnselectRow(2) : frm.gvTags.UnselectRow(3) : frm.gvTags.UnselectRow(4)
         frm.btnSendToPrinter.PerformClick()
@@ -135,8 +132,7 @@ Public Class JobTests
 
     <Test>
     Public Sub Job08_RowColoursFollowStatus()
-        Search(frm, "31001-A5")
-        Pump(Function() frm.gvTags.RowCount = 5)
+        LoadJob(frm)
         Wait(200)
         Assert.That(RowColor(frm, 3).ToArgb(), [Is].EqualTo(Color.LightGreen.ToArgb()))
         Assert.That(RowColor(frm, 4).ToArgb(), [Is].EqualTo(Color.Yellow.ToArgb()))
@@ -244,8 +240,7 @@ Public Class JobTests
         Assert.That(Pump(Function() frm.lblPrinterStatus.Text = "Printer state: Idle"), [Is].True)
         Dim seen As New List(Of String)
         AddHandler frm.lblPrinterStatus.TextChanged, Sub() seen.Add(frm.lblPrinterStatus.Text)
-        Search(frm, "31001-A5")
-        Pump(Function() frm.gvTags.RowCount = 5)
+        LoadJob(frm)
         frm.btnSelectAll.PerformClick()
         frm.btnSendToPrinter.PerformClick()
         Assert.That(Pump(Function() seen.Count >= 2 AndAlso seen.Last() = "Printer state: Idle"), [Is].True)

@@ -121,8 +121,7 @@ Public Class RuleTests
         If Not IO.Directory.Exists(record) Then IO.Directory.CreateDirectory(record)
         Dim frm As FrmMain = StartMain(data)
         Try
-            Search(frm, "31001-A5")
-            Pump(Function() frm.gvTags.RowCount = 5)
+            LoadJob(frm)
             Dim msg = Answer("Error Message", Sub(f) Click(f, "btnOK"))
             frm.btnSelectAll.PerformClick()
             frm.gvTags.UnselectRow(3) : frm.gvTags.UnselectRow(4)
