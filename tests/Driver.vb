@@ -37,8 +37,24 @@ Friend Module Driver
         End With
     End Sub
 
+    Private ReadOnly openSince As New Dictionary(Of Form, DateTime)
+    Private watchdog As Windows.Forms.Timer
+
+    'A dialog that no test answers is closed after a while, so a broken job fails instead of hanging.
+    Private Sub CloseForgottenDialogs()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+            If Not openSince.ContainsKey(f) Then openSince(f) = DateTime.Now
+            If DateTime.Now - openSince(f) > TimeSpan.FromSeconds(10) Then f.DialogResult = DialogResult.Cancel
+        Next
+    End Sub
+
     'Shows FrmMain and waits until the CORE has answered its authentication.
     Friend Function StartMain(Optional ByVal endPoint As String = Nothing) As FrmMain
+        If watchdog Is Nothing Then
+            watchdog = New Windows.Forms.Timer With {.Interval = 500}
+            AddHandler watchdog.Tick, Sub() CloseForgottenDialogs()
+            watchdog.Start()
+        End If
         UseSettings(endPoint)
         Dim frm As New FrmMain()
         frm.Show()

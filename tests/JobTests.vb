@@ -163,6 +163,8 @@ Public Class JobTests
 
     <Test>
     Public Sub Job10_OptionsBehindPasswordSavesSettings()
+        Dim moved As String = Path.Combine(Dir, "MovedCore.xml")
+        IO.File.WriteAllText(moved, IO.File.ReadAllText(TestData).Replace("TEST STATION", "MOVED STATION"))
         Dim pass = Answer("Enter Password", Sub(f)
                                                      CType(f, FrmEnterPassword).txtPassword.Text = "test-pass"
                                                      f.DialogResult = DialogResult.OK
@@ -171,6 +173,7 @@ Public Class JobTests
                                          Dim o As FrmOptions = CType(f, FrmOptions)
                                          Assert.That(o.txtPrinterIP.Text, [Is].EqualTo("127.0.0.1"))
                                          o.txtStationName.Text = "TEST STATION B"
+                                         o.txtCoreEndpointName.Text = moved
                                          o.cbEnableVerboseLogging.Checked = False
                                          o.btnOK.PerformClick()
                                      End Sub)
@@ -180,7 +183,10 @@ Public Class JobTests
         Assert.That(frm.lblStationName.Text, [Is].EqualTo("TEST STATION B"))
         Assert.That(App.Configuration.VerboseLoggingEnabled, [Is].False)
         Assert.That(Pump(Function() frm.lblPrinterStatus.Text = "Printer state: Idle"), [Is].True)
+        ' A new endpoint: the CORE reconnects there.
+        Assert.That(Pump(Function() CStr(GetPrivate(frm, "_coreJobName")) = "MOVED STATION"), [Is].True)
         Assert.That(frm.lblCoreStatus.Text, [Is].EqualTo("Core: Connected"))
+        Assert.That(App.Configuration.CoreEndPointName, [Is].EqualTo(moved))
         ' The printer runs again and the search works after the dialog.
         Search(frm, "31001-A5")
         Assert.That(Pump(Function() frm.gvTags.RowCount = 5), [Is].True)
