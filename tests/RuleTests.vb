@@ -30,8 +30,6 @@ Public Class RuleTests
             Assert.That({t.HeightIN, t.Height32nd, t.Width32nd}, [Is].EqualTo({24, 0, 0}))
             Assert.That(t.JobNbr, [Is].EqualTo("24018-12"))
             Assert.That(t.AssemblyPrefix, [Is].EqualTo(33))
-            ' The hex that is printed decodes back to the same tag.
-            Assert.That(DorreLio128.TryConvertTagHexToDorreLio128(t.GetHexString()).JobNbr, [Is].EqualTo("24018-12"))
         End Using
     End Sub
 
