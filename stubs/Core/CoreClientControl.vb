@@ -24,7 +24,7 @@ Namespace RenleTro.DorreLio.Core
         Private _authenticated As Boolean
         Private _stopping As Boolean
         Private _thread As Thread
-        Private _inputPos As Long
+        Private _input As FileTail
         Private ReadOnly _work As New Queue(Of Action)
         Private ReadOnly _wake As New AutoResetEvent(False)
 
@@ -52,7 +52,7 @@ Namespace RenleTro.DorreLio.Core
         Public Sub Start()
             _stopping = False
             ' Only lines written to the input file from now on count.
-            _inputPos = If(File.Exists(InputFile), New FileInfo(InputFile).Length, 0)
+            _input = New FileTail(InputFile)
             _thread = New Thread(AddressOf Run) With {.IsBackground = True, .Name = "CORE client"}
             _thread.Start()
         End Sub
@@ -107,20 +107,8 @@ Namespace RenleTro.DorreLio.Core
         End Sub
 
         Private Sub ReadInput()
-            Dim chunk As String
-            Using fs As New FileStream(InputFile, FileMode.OpenOrCreate, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete)
-                If fs.Length < _inputPos Then _inputPos = 0 ' the file was emptied
-                If fs.Length = _inputPos Then Return
-                fs.Position = _inputPos
-                Dim buf(CInt(fs.Length - _inputPos) - 1) As Byte
-                Dim n As Integer = fs.Read(buf, 0, buf.Length)
-                Dim lastNl As Integer = Array.LastIndexOf(buf, CByte(10), n - 1)
-                If lastNl < 0 Then Return ' wait for the line to be finished
-                _inputPos += lastNl + 1
-                chunk = System.Text.Encoding.UTF8.GetString(buf, 0, lastNl + 1)
-            End Using
-            For Each line In chunk.Split({vbLf, vbCr}, StringSplitOptions.RemoveEmptyEntries)
-                Dim parts = line.Trim().Split({" "c, ControlChars.Tab}, 2, StringSplitOptions.RemoveEmptyEntries)
+            For Each line In _input.NewLines()
+                Dim parts = line.Split({" "c, ControlChars.Tab}, 2, StringSplitOptions.RemoveEmptyEntries)
                 If parts.Length < 2 Then Continue For
                 Select Case parts(0).ToUpperInvariant()
                     Case "TAG"

@@ -83,7 +83,6 @@ Namespace RenleTro.DorreLio.Core
             Me.ObsTime = obsTime
             Me.EPCData = epcData
             Me.StationName = stationName
-            Me.Description = description
             Me.ObsType = obsType
         End Sub
 
@@ -92,7 +91,6 @@ Namespace RenleTro.DorreLio.Core
         Public Property TagType As Integer
         Public Property ObsType As ObservationType
         Public Property StationName As String
-        Public Property Description As String
     End Class
 
     Public Class LabelApplied

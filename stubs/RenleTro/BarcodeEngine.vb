@@ -1,7 +1,6 @@
 ' Stand-in for the barcode scanner SDK (a device that can't be had): the text file scanner.txt in the
 ' application folder is the scanner; each non-empty line appended after Open is one barcode read.
 Imports System.IO
-Imports System.Text
 Imports System.Threading
 
 Namespace RenleTro.Zebra.BarcodeEngine
@@ -65,8 +64,8 @@ Namespace RenleTro.Zebra.BarcodeEngine
             If Not File.Exists(scanFile) Then File.WriteAllText(scanFile, "")
             _scanner = New scanner With {.GUID = Guid.NewGuid().ToString(), .ScannerId = "1", .ModelNumber = "text file", .SerialNumber = scanFile}
             _closing = False
-            Dim start = New FileInfo(scanFile).Length
-            _poller = New Thread(Sub() Poll(scanFile, start, _scanner)) With {.IsBackground = True, .Name = "BarcodeEngine"}
+            Dim tail As New FileTail(scanFile)
+            _poller = New Thread(Sub() Poll(tail, _scanner)) With {.IsBackground = True, .Name = "BarcodeEngine"}
             _poller.Start()
             RaiseEvent ScannerConnectionChange(_scanner, True)
         End Sub
@@ -84,22 +83,12 @@ Namespace RenleTro.Zebra.BarcodeEngine
             RaiseEvent ScannerConnectionChange(old, False)
         End Sub
 
-        ' Reads what was appended since the last look; a line counts once its newline is there.
-        Private Sub Poll(scanFile As String, pos As Long, scn As scanner)
-            Dim pending As String = ""
+        ' Each complete line appended to the file is one read.
+        Private Sub Poll(tail As FileTail, scn As scanner)
             Do Until _closing
                 Thread.Sleep(150)
-                Using fs As New FileStream(scanFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete)
-                    If fs.Length <= pos Then Continue Do
-                    fs.Position = pos
-                    Dim buf(CInt(fs.Length - pos) - 1) As Byte
-                    pos += fs.Read(buf, 0, buf.Length)
-                    pending &= Encoding.UTF8.GetString(buf)
-                End Using
-                Dim lines = pending.Split(ControlChars.Lf)
-                pending = lines.Last()
-                For Each line In lines.Take(lines.Length - 1)
-                    If line.Trim() <> "" Then RaiseEvent BarcodeRead(scn, New BarcodeScanData(line.TrimEnd(ControlChars.Cr)))
+                For Each line In tail.NewLines()
+                    RaiseEvent BarcodeRead(scn, New BarcodeScanData(line))
                 Next
             Loop
         End Sub
