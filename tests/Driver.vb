@@ -98,6 +98,11 @@ Friend Module Driver
         Return CStr(frm.gvTags.GetRowCellValue(row, field))
     End Function
 
+    'One field of every grid row, top to bottom.
+    Friend Function Cells(ByVal frm As FrmMain, ByVal field As String) As String()
+        Return Enumerable.Range(0, frm.gvTags.RowCount).Select(Function(i) Cell(frm, i, field)).ToArray()
+    End Function
+
     'The colour that the grid paints in a row's job name cell.
     Friend Function RowColor(ByVal frm As FrmMain, ByVal row As Integer) As Color
         Dim grid As DataGridView = CType(frm.gcTags.Controls(0), DataGridView)

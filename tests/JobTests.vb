@@ -56,8 +56,7 @@ Public Class JobTests
     Public Sub Job03_SearchFillsGridUnprintedFirstAndResetEmptiesIt()
         Search(frm, "31001-A5")
         Assert.That(Pump(Function() frm.gvTags.RowCount = 5), [Is].True)
-        Dim assemblies = Enumerable.Range(0, 5).Select(Function(i) Cell(frm, i, "_Assembly")).ToArray()
-        Assert.That(assemblies, [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
+        Assert.That(Cells(frm, "_Assembly"), [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
         Assert.That(Cell(frm, 0, "Type"), [Is].EqualTo("Cold Seal"))
         Assert.That(Cell(frm, 2, "Type"), [Is].EqualTo("Mylar"))
         Assert.That(frm.gvTags.GetRowCellValue(3, "ScanSuccess"), [Is].True)
@@ -103,7 +102,7 @@ Public Class JobTests
     <Test>
     Public Sub Job06_PrintSelectedRowsInOrderAndLogThem()
         LoadJob(frm)
-        Dim ids = Enumerable.Range(0, 5).Select(Function(i) Cell(frm, i, "_Id")).ToList()
+        Dim ids = Cells(frm, "_Id")
         frm.btnSelectAll.PerformClick()
         frm.btnSendToPrinter.PerformClick()
         Dim obs As String = Path.Combine(Dir, "TestCore.observations.txt")
@@ -112,8 +111,8 @@ Public Class JobTests
         Dim assys = Text.RegularExpressions.Regex.Matches(Spool(), "ASSY (\d+)").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value).ToArray()
         Assert.That(assys, [Is].EqualTo({"4", "7", "30", "1", "2"}))
         Assert.That(IO.File.ReadAllLines(obs).All(Function(l) l.Contains("UIDPrinted")), [Is].True)
-        Assert.That(Enumerable.Range(0, 5).Select(Function(i) Cell(frm, i, "_Assembly")).ToArray(), [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
-        Assert.That(Enumerable.Range(0, 5).Any(Function(i) ids.Contains(Cell(frm, i, "_Id"))), [Is].False)
+        Assert.That(Cells(frm, "_Assembly"), [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
+        Assert.That(Cells(frm, "_Id").Intersect(ids), [Is].Empty)
     End Sub
 
     <Test>
@@ -124,7 +123,7 @@ Public Class JobTests
         frm.btnSendToPrinter.PerformClick()
         Assert.That(Pump(Function() PrintedHex().Count = 1), [Is].True)
         Wait(300)
-        Dim row As Integer = Enumerable.Range(0, 5).First(Function(i) Cell(frm, i, "_Assembly") = "4R")
+        Dim row As Integer = Array.IndexOf(Cells(frm, "_Assembly"), "4R")
         Assert.That(frm.gvTags.GetRowCellValue(row, "ScanSuccess"), [Is].False)
         AppendLine("TestCore.input.txt", "APPLIED " & PrintedHex()(0))
         Assert.That(Pump(Function() CBool(frm.gvTags.GetRowCellValue(row, "ScanSuccess"))), [Is].True)

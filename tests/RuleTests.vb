@@ -63,12 +63,12 @@ Public Class RuleTests
                                                          f.DialogResult = DialogResult.OK
                                                      End Sub)
             Dim args As Object() = {code, False}
-            Assert.That(frm.GetType().GetMethod("CheckPasswordEntry", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, args), [Is].False)
+            Assert.That(CallPrivate(frm, "CheckPasswordEntry", args), [Is].False)
             pass.Stop() : warn.Stop()
             Assert.That(warn.Count, [Is].EqualTo(1))
             Assert.That(args(1), [Is].False)
             pass = Answer("Enter Password", Sub(f) f.DialogResult = DialogResult.Cancel)
-            Assert.That(frm.GetType().GetMethod("CheckPasswordEntry", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, args), [Is].False)
+            Assert.That(CallPrivate(frm, "CheckPasswordEntry", args), [Is].False)
             pass.Stop()
             Assert.That(args(1), [Is].True)
         End Using
