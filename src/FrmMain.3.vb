@@ -374,7 +374,7 @@ Partial Public Class FrmMain
             mPrintControl.Start()
         Catch ex As Exception
 
-            AppLogger.LogMsg(LogLevel.Error, "{0} Error starting the Printer Control!", Me.Text, ex.Message & vbCrLf & ex.ToString())
+            AppLogger.LogMsg(LogLevel.Error, "{0} Error starting the Printer Control! {1}", Me.Text, ex.Message & vbCrLf & ex.ToString())
         End Try
     End Sub
     Private Sub StopPrintControl()
@@ -384,6 +384,7 @@ Partial Public Class FrmMain
             '----------------------------------------------------------------------------------
             '  Unsubscribe from PrintControl events and shut down the control.
             '----------------------------------------------------------------------------------
+            If mPrintControl Is Nothing Then Exit Sub
             RemoveHandler mPrintControl.ConnectionStatusChanged, New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChange)
             RemoveHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted)
             RemoveHandler mPrintControl.PrintQueueEmpty, New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterQueueEmpty)
@@ -400,7 +401,7 @@ Partial Public Class FrmMain
             mPrintControl = Nothing
         Catch ex As Exception
 
-            AppLogger.LogMsg(LogLevel.Error, "{0} Error stopping the Printer Control!", Me.Text, ex.Message & vbCrLf & ex.ToString())
+            AppLogger.LogMsg(LogLevel.Error, "{0} Error stopping the Printer Control! {1}", Me.Text, ex.Message & vbCrLf & ex.ToString())
         End Try
     End Sub
     Private Sub OnPrinterConnectionChange(printerCtrl As PrinterControl, bConnected As Boolean)
@@ -475,7 +476,7 @@ Partial Public Class FrmMain
             lblPrinterStatus.BackColor = backcolor
         Catch ex As Exception
 
-            AppLogger.LogMsg(LogLevel.Error, "{0} Update CtrlStateText error occurred!", Me.Text, ex.Message & vbCrLf & ex.ToString())
+            AppLogger.LogMsg(LogLevel.Error, "{0} Update CtrlStateText error occurred! {1}", Me.Text, ex.Message & vbCrLf & ex.ToString())
         End Try
     End Sub
     Private Sub UpdatePrinterStatusText()
@@ -498,7 +499,7 @@ Partial Public Class FrmMain
             lblPrinterStatus.ForeColor = If(bConnected, Color.Black, Color.Black)
             lblPrinterStatus.BackColor = If(bConnected, Color.LimeGreen, Color.Red)
         Catch ex As Exception
-            AppLogger.LogMsg(LogLevel.Error, "{0} Update PrinterStatusText error occurred!", Me.Text, ex.Message & vbCrLf & ex.ToString())
+            AppLogger.LogMsg(LogLevel.Error, "{0} Update PrinterStatusText error occurred! {1}", Me.Text, ex.Message & vbCrLf & ex.ToString())
         End Try
     End Sub
     Private Sub OnPrinterQueueEmpty(printerCtrl As PrinterControl)

@@ -186,6 +186,7 @@ Partial Public Class FrmMain
         Try
             ' Import Data From Component Table
             Dim ComponentMstrR As dsComponentMstr.ComponentsMstrRow = DirectCast(DirectCast(gvTags.GetRow(iRowIndex), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
+            Dim LabelSent As Boolean = False
 
             'Find Line with 3 Info's and Print Labels for each line containing Component.
             If ComponentsNotOnOrder.Count > 0 Then
@@ -230,6 +231,7 @@ Partial Public Class FrmMain
                                                                                     EpcFormat)
                                 AppLogger.LogMsg(LogLevel.Info, "printer1.SendLabelFormat {0}", Lines)
                                 mPrintControl.SendLabelFormat(Lines)
+                                LabelSent = True
 
                                 ' At most one label is sent per call, for the first matching
                                 ' component.
@@ -244,6 +246,9 @@ Partial Public Class FrmMain
                     End If
                 Next
             End If
+            ' No matching component or no connected printer: no print event will follow, so the
+            ' row is flagged below and the batch moves on.
+            If Not LabelSent AndAlso ContinuePrinting Then Throw New InvalidOperationException("No label was sent for row " & iRowIndex)
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Exception, "FrmMain.PrintTag in {0}: {1}", Me.Text, ex.Message & vbTab & ex.ToString)
             Try

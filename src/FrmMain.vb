@@ -319,8 +319,8 @@ Partial Public Class FrmMain
     Private Function MapDinFromScan(ByVal theDIN As String) As String
         Dim Descript As String = ""
 
-        ' String compared with Integer cases: the string is converted to a number, so "01"
-        ' matches Case 1 and non-numeric input throws. Unmapped numbers come back unchanged.
+        ' The Integer cases are converted to String, so the comparison is text: "01" is not
+        ' Case 1, and any unmapped value, letters included, comes back unchanged.
         Select Case theDIN
             Case 1
                 Descript = "Mylar"

@@ -113,6 +113,17 @@ Public Class JobTests
         Assert.That(IO.File.ReadAllLines(obs).All(Function(l) l.Contains("UIDPrinted")), [Is].True)
         Assert.That(Cells(frm, "_Assembly"), [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
         Assert.That(Cells(frm, "_Id").Intersect(ids), [Is].Empty)
+        ' With the printer gone, each row is flagged and the batch ends with one message.
+        Dim printer As RenleTro.DorreLio.Core.PrinterControl = GetPrivate(frm, "mPrintControl")
+        printer.Shutdown()
+        Assert.That(Pump(Function() Not printer.IsConnected), [Is].True)
+        Dim msg = Answer("Error Message", Sub(f) Click(f, "btnOK"))
+        frm.btnSelectAll.PerformClick()
+        frm.btnSendToPrinter.PerformClick()
+        msg.Stop()
+        Assert.That(msg.Count, [Is].EqualTo(1))
+        Assert.That(Enumerable.Range(0, 5).All(Function(i) CBool(frm.gvTags.GetRowCellValue(i, "ErrorPrint"))), [Is].True)
+        Assert.That(GetPrivate(frm, "ContinuePrinting"), [Is].False)
     End Sub
 
     <Test>
