@@ -17,13 +17,7 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     Private mPrintControl As PrinterControl                     'The printer control object.
-    Private cbassClient As RenleTro.DorreLio.Core.CoreClientControl
-
-    Dim cmpntList2 As List(Of ComponentMstr2)
-    Dim componentmstr As dsComponentMstr
     Dim tagSeq As Integer
-    Dim btnDic As Dictionary(Of Integer, Boolean)
-    Private tagDataSet As dsTagData
 
 #Region "Printer"
 
@@ -192,9 +186,9 @@ Partial Public Class FrmMain
                             thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         End If
                     Next
-                    ' btnDic is keyed by the grid's current row index and records whether that
+                    ' thy_gvTags_selections is keyed by the grid's current row index and records whether that
                     ' row is already printed. Dictionary.Add throws on a key already present,
-                    ' so btnDic must hold none of these indices when this loop runs.
+                    ' so thy_gvTags_selections must hold none of these indices when this loop runs.
                     For iGrdRow As Integer = 0 To gvTags.RowCount - 1
                         Dim tagPtr As dsComponentMstr.ComponentsMstrRow = CType(CType(gvTags.GetRow(iGrdRow), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
 

@@ -9,15 +9,8 @@ Imports CabineTRACK.DorreLio.TagStructure
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private MyPrinter As PrinterControl
-    Private MyUIDFilter As DorreLio128
     Private ContinuePrinting As Boolean
-    Private MyCore As CoreClientControl
-    Private SeqObject As List(Of ComponentMstr2)
-    Private ComponentsData As dsComponentMstr
     Private FromIndex As Integer
-    Private FromId As Integer
-    Private CheckBoxes As Dictionary(Of Integer, Boolean)
     Private CheckedRowsInfo As List(Of Integer)
     Private ErrorsFound As Integer
     Private bErrorMsg As Boolean
@@ -53,8 +46,8 @@ Partial Public Class FrmMain
                     Dim ComponentMstrRB As dsComponentMstr.ComponentsMstrRow = DirectCast(gvTags.GetRow(FromIndex).Row, dsComponentMstr.ComponentsMstrRow)
                     ' The cloned ItemArray gives the new row its own copy of the field values.
                     ComponentMstrB.ItemArray = DirectCast(ComponentMstrRB.ItemArray.Clone, Object())
-                    ' The copy takes the next id. For example, FromId 120 gives _Id "121" and
-                    ' leaves FromId at 121.
+                    ' The copy takes the next id. For example, tagSeq 120 gives _Id "121" and
+                    ' leaves tagSeq at 121.
                     ComponentMstrB._Id = (tagSeq + 1).ToString
                     ' The copy starts with no scan result and no print error.
                     ComponentMstrB.ScanSuccess = False
@@ -165,9 +158,9 @@ Partial Public Class FrmMain
                 For Each rowIdx As Integer In CheckedRowsInfo
                     If gvTags.GetRowCellValue(rowIdx, "Select") Then
                         If CheckedRowsInfo.Count > 1 Then
-                            If BigMessageBox.Show("Do you want to print the uid tag and labels for each of the selected rows now?", "Information Message", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+                            If BigMessageBox.Show("Do you want to print the uid tag and labels for each of the selected rows now?", "Information Message", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.No Then Exit Sub
                         Else
-                            If BigMessageBox.Show("Do you want to print the uid tag and labels now?", "Information Message", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+                            If BigMessageBox.Show("Do you want to print the uid tag and labels now?", "Information Message", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.No Then Exit Sub
                         End If
                         Exit For
                     End If
@@ -218,7 +211,7 @@ Partial Public Class FrmMain
                                     ThicknessInches = ThicknessInches.Substring(0, ThicknessInches.IndexOf(".") + 5)
                                 End If
 
-                                ' "Not Assigned" is printed as blank. This changes the SeqObject
+                                ' "Not Assigned" is printed as blank. This changes the ComponentsNotOnOrder
                                 ' entry for later labels too.
                                 If myComponent.ColorDesc = "Not Assigned" Then myComponent.ColorDesc = ""
                                 If myComponent.StyleDesc = "Not Assigned" Then myComponent.StyleDesc = ""

@@ -14,7 +14,6 @@ Partial Public Class FrmMain
 
 #Region "Fields"
 
-    Private _printer As PrinterControl
     Private _reInitializingDataLists As Boolean
 
     ' Zebra Barcode Scanner
@@ -25,9 +24,6 @@ Partial Public Class FrmMain
     Private _core As CoreClientControl
     Private _coreAuthenticated As Boolean
     Private _coreJobName As String
-
-    ' Grid Object & Other Variables
-    Private _ds As dsTagData
 
     ' Feature switches: every feature of the station is on.
     Private ReadOnly _scnFeature_ChangeRowColor As New FeatureSwitch

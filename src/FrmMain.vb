@@ -19,23 +19,17 @@ Partial Public Class FrmMain
 
 #Region "Fields"
 
-    Private thy_PrinterControl As PrinterControl
-
     'Printing objects
     Private currentDorreLioTag As CabineTRACK.DorreLio.TagStructure.DorreLio128 = Nothing
 
     Private desabled_KeyPreview As Boolean = False
 
-    Private thy_bcmd_configuration As RenleTro.Zebra.BarcodeEngine.BarcodeEngine
-    Private thy_bcmd_scanner As RenleTro.Zebra.BarcodeEngine.scanner = Nothing
 
     ''' <summary>
     ''' Anchored only at the start: "01" plus 14 digits, so 16 characters such as
     ''' "0112345678901234" match, and any trailing characters are allowed.
     ''' </summary>
     Private Const JobNumPattern As String = "^01[0-9]{14}"
-
-    Private core As CoreClientControl
 
     Private assblyRequestCompleted As Boolean = False
     Dim ComponentsNotOnOrder As New List(Of ComponentMstr2)

@@ -1,6 +1,5 @@
 ' Stand-in for the outside library's Windows Forms helpers: a form validator and a big-font message box.
 Imports System.Text.RegularExpressions
-Imports DR = System.Windows.Forms.DialogResult
 
 Namespace RenleTro.Windows.Forms
 
@@ -32,21 +31,21 @@ Namespace RenleTro.Windows.Forms
     ' Modal message in a big font. Buttons are named by their result ("btnYes", "btnOK" ...).
     Public Class BigMessageBox
         Public Shared Function Show(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon,
-                                    defaultButton As MessageBoxDefaultButton) As DR
+                                    defaultButton As MessageBoxDefaultButton) As DialogResult
             Return Show(text, caption, buttons, icon, defaultButton, 0)
         End Function
 
         ' The icon and options do not change this plain box.
         Public Shared Function Show(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon,
-                                    defaultButton As MessageBoxDefaultButton, options As MessageBoxOptions) As DR
-            Dim results() As DR
+                                    defaultButton As MessageBoxDefaultButton, options As MessageBoxOptions) As DialogResult
+            Dim results() As DialogResult
             Select Case buttons
-                Case MessageBoxButtons.OKCancel : results = {DR.OK, DR.Cancel}
-                Case MessageBoxButtons.AbortRetryIgnore : results = {DR.Abort, DR.Retry, DR.Ignore}
-                Case MessageBoxButtons.YesNoCancel : results = {DR.Yes, DR.No, DR.Cancel}
-                Case MessageBoxButtons.YesNo : results = {DR.Yes, DR.No}
-                Case MessageBoxButtons.RetryCancel : results = {DR.Retry, DR.Cancel}
-                Case Else : results = {DR.OK}
+                Case MessageBoxButtons.OKCancel : results = {DialogResult.OK, DialogResult.Cancel}
+                Case MessageBoxButtons.AbortRetryIgnore : results = {DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}
+                Case MessageBoxButtons.YesNoCancel : results = {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
+                Case MessageBoxButtons.YesNo : results = {DialogResult.Yes, DialogResult.No}
+                Case MessageBoxButtons.RetryCancel : results = {DialogResult.Retry, DialogResult.Cancel}
+                Case Else : results = {DialogResult.OK}
             End Select
             Dim big As New Font(Control.DefaultFont.FontFamily, 16)
             Using f As New Form With {.Text = caption, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink,
@@ -65,14 +64,6 @@ Namespace RenleTro.Windows.Forms
                 Return f.ShowDialog()
             End Using
         End Function
-    End Class
-
-    ' Not part of the outside library: under "Imports RenleTro", "Windows.Forms.DialogResult.No" binds to
-    ' this namespace, so this keeps such code meaning the framework's value.
-    Public NotInheritable Class DialogResult
-        Public Const No As DR = DR.No
-        Private Sub New()
-        End Sub
     End Class
 
 End Namespace
