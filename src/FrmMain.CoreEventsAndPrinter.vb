@@ -41,7 +41,7 @@ Partial Public Class FrmMain
                     ' the same bar code are discarded.
                     For Each item As ComponentMstr2 In assemblyList.ComponentList2
                         If Not distinctlist.Contains(item.AssblyBarCode) Then
-                            ComponentsNotOnOrder.Add(item)
+                            jobComponents.Add(item)
                             distinctlist.Add(item.AssblyBarCode)
                         End If
                     Next
@@ -54,10 +54,10 @@ Partial Public Class FrmMain
 
                         ' Assets are fetched only for the job of the first distinct component.
                         ' Components of other jobs in the same list find no asset.
-                        _core.AssetMaster_GetByJobNbr(ComponentsNotOnOrder.Item(0).JobNbr, assetList)
+                        _core.AssetMaster_GetByJobNbr(jobComponents.Item(0).JobNbr, assetList)
                     End If
-                    txtJobNum.Text = Me.ComponentsNotOnOrder.Item(0).JobNbr
-                    For Each cmpnt As ComponentMstr2 In ComponentsNotOnOrder
+                    txtJobNum.Text = Me.jobComponents.Item(0).JobNbr
+                    For Each cmpnt As ComponentMstr2 In jobComponents
                         ' The assembly suffix is the last character of the bar code. An empty
                         ' bar code makes Substring throw, and the Catch below then drops the
                         ' rest of the batch.
@@ -85,7 +85,7 @@ Partial Public Class FrmMain
                         Dim jobno As Integer = CInt(cmpnt.JobNbr.Substring(0, dashIndex))
                         Dim blockno As String = cmpnt.JobNbr.Substring(dashIndex + 1, len - (dashIndex + 1))
 
-                        Dim cmp As dsComponentMstr.ComponentsMstrRow = thy_dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow()
+                        Dim cmp As dsComponentMstr.ComponentsMstrRow = _dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow()
                         ' Ids continue from tagSeq, which rises by one per component built, so
                         ' ids within one batch are consecutive.
                         cmp._Id = tagSeq + 1
@@ -170,33 +170,34 @@ Partial Public Class FrmMain
                     newComponents = SortComponentList(newComponents)
                     For Each cmp As dsComponentMstr.ComponentsMstrRow In newComponents
 
-                        Dim newTag As Boolean = False
-                        ' newTag becomes True when a row with the same job, assembly and
+                        Dim existtag As Boolean = False
+                        ' existtag becomes True when a row with the same job, assembly and
                         ' component is already in the grid, and only then is the row skipped.
                         ' Loading the same job twice therefore adds no row twice.
                         For iGrdRow As Integer = 0 To gvTags.RowCount - 1
                             Dim tagPtr As dsComponentMstr.ComponentsMstrRow = CType(CType(gvTags.GetRow(iGrdRow), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
                             If tagPtr.JobNbr = cmp.JobNbr And tagPtr._Assembly = cmp._Assembly And tagPtr.Component = cmp.Component Then
-                                newTag = True
+                                existtag = True
                             End If
                         Next
-                        If Not newTag Then
-                            thy_dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(cmp)
+                        If Not existtag Then
+                            _dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(cmp)
                             ' Each added row is accepted at once so it stays Unchanged.
-                            thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                            _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         End If
                     Next
-                    ' thy_gvTags_selections is keyed by the grid's current row index and records whether that
-                    ' row is already printed. Dictionary.Add throws on a key already present,
-                    ' so thy_gvTags_selections must hold none of these indices when this loop runs.
+                    ' _gvTags_printedOff is keyed by the grid's current row index and records
+                    ' whether that row is already printed. Dictionary.Add throws on a key already
+                    ' present, so _gvTags_printedOff must hold none of these indices when this
+                    ' loop runs.
                     For iGrdRow As Integer = 0 To gvTags.RowCount - 1
                         Dim tagPtr As dsComponentMstr.ComponentsMstrRow = CType(CType(gvTags.GetRow(iGrdRow), DataRowView).Row, dsComponentMstr.ComponentsMstrRow)
 
                         If tagPtr.PrintedOff Then
-                            thy_gvTags_selections.Add(iGrdRow, True)
+                            _gvTags_printedOff.Add(iGrdRow, True)
 
                         Else
-                            thy_gvTags_selections.Add(iGrdRow, False)
+                            _gvTags_printedOff.Add(iGrdRow, False)
                         End If
 
                     Next
@@ -292,7 +293,7 @@ Partial Public Class FrmMain
                         GetTagtype = publishTag.TagType.ToString()
                     End If
 
-                    Dim newTag As dsTagData.TagDataRow = thy_dsTagData.TagData.NewTagDataRow()
+                    Dim newTag As dsTagData.TagDataRow = _tagDataSet.TagData.NewTagDataRow()
                     newTag._Id = publishTag.GetHexString()
                     newTag.JobNbr = publishTag.JobNbr
                     newTag._Assembly = publishTag.AssemblyPrefix.ToString() & publishTag.AssemblySuffix
@@ -305,8 +306,8 @@ Partial Public Class FrmMain
                     newTag.Width = CDec(CType(publishTag.WidthIN + publishTag.Width32nd / 32.0, Double))
                     newTag.Width = Math.Round(newTag.Width, 4)
                     newTag.EndEdit()
-                    thy_dsTagData.TagData.AddTagDataRow(newTag)
-                    thy_dsTagData.TagData.AcceptChanges()
+                    _tagDataSet.TagData.AddTagDataRow(newTag)
+                    _tagDataSet.TagData.AcceptChanges()
                     gvTags.MoveLast()
                     ' lblTagCount.Tag holds the format string, with {0} for the count. The
                     ' label is then centred on the form, e.g. a form width of 800 and a label
@@ -337,7 +338,7 @@ Partial Public Class FrmMain
                     If tagPtr.JobNbr = publishLabel.JobNbr And tagPtr._Assembly = publishLabel.AssemblyPrefix & publishLabel.AssemblySuffix And tagPtr.Component = publishLabel.Component Then
                         tagPtr.ScanSuccess = True
                         row.EndEdit()
-                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                        _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                         Exit For
                     End If
@@ -361,7 +362,7 @@ Partial Public Class FrmMain
             ' Handlers are attached before Start so events raised as soon as the control
             ' starts are received.
             AddHandler mPrintControl.ConnectionStatusChanged, New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChange)
-            AddHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted)
+            AddHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted)
             AddHandler mPrintControl.PrintQueueEmpty, New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterQueueEmpty)
             AddHandler mPrintControl.StateChange, New PrinterControl.StateChangeDelegate(AddressOf OnPrinterStateChange)
 
@@ -380,7 +381,7 @@ Partial Public Class FrmMain
             '----------------------------------------------------------------------------------
             If mPrintControl Is Nothing Then Exit Sub
             RemoveHandler mPrintControl.ConnectionStatusChanged, New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChange)
-            RemoveHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted)
+            RemoveHandler mPrintControl.LabelPrinted, New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted)
             RemoveHandler mPrintControl.PrintQueueEmpty, New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterQueueEmpty)
             RemoveHandler mPrintControl.StateChange, New PrinterControl.StateChangeDelegate(AddressOf OnPrinterStateChange)
 

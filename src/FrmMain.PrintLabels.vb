@@ -17,11 +17,11 @@ Partial Public Class FrmMain
 
     'Required by the Windows Form Designer
 
-    Private Sub MyPrinter_LabelPrinted(printer As PrinterControl, fromRfid As Boolean, fromErt As String)
+    Private Sub OnLabelPrinted(printer As PrinterControl, fromRfid As Boolean, fromErt As String)
         ' The printer may raise this event off the UI thread. BeginInvoke queues the same call on
         ' the UI thread and returns without waiting.
         If InvokeRequired Then
-            BeginInvoke(New PrinterControl.LabelPrintedDelegate(AddressOf MyPrinter_LabelPrinted), New Object() {printer, fromRfid, fromErt})
+            BeginInvoke(New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted), New Object() {printer, fromRfid, fromErt})
         Else
             Try
                 Dim xObs As New Observation(Now,
@@ -42,7 +42,7 @@ Partial Public Class FrmMain
                         CheckedRowsInfo(i) -= 1
                     Next
 
-                    Dim ComponentMstrB As dsComponentMstr.ComponentsMstrRow = thy_dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow
+                    Dim ComponentMstrB As dsComponentMstr.ComponentsMstrRow = _dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow
                     Dim ComponentMstrRB As dsComponentMstr.ComponentsMstrRow = DirectCast(gvTags.GetRow(FromIndex).Row, dsComponentMstr.ComponentsMstrRow)
                     ' The cloned ItemArray gives the new row its own copy of the field values.
                     ComponentMstrB.ItemArray = DirectCast(ComponentMstrRB.ItemArray.Clone, Object())
@@ -53,12 +53,12 @@ Partial Public Class FrmMain
                     ComponentMstrB.ScanSuccess = False
                     ComponentMstrB.ErrorPrint = False
                     tagSeq += 1
-                    thy_dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(ComponentMstrB)
-                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                    _dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(ComponentMstrB)
+                    _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                     ' The code treats the last grid row as the copy just added and marks it
                     ' selected.
-                    thy_gvTags_selections(gvTags.RowCount - 1) = True
+                    _gvTags_printedOff(gvTags.RowCount - 1) = True
                     gvTags.SetRowCellValue(gvTags.RowCount - 1, "img", My.Resources.apply_32x32)
                     gvTags.SetRowCellValue(gvTags.RowCount - 1, "Select", True)
 
@@ -67,16 +67,16 @@ Partial Public Class FrmMain
                     ' The printed row was just deleted, so later rows moved up one place. The
                     ' flags are rebuilt from the Select column so keys again run 0 to RowCount -
                     ' 1.
-                    thy_gvTags_selections.Clear()
+                    _gvTags_printedOff.Clear()
                     For i As Integer = 0 To gvTags.RowCount - 1
                         If gvTags.GetRowCellValue(i, "Select") = True Then
-                            thy_gvTags_selections.Add(i, True)
+                            _gvTags_printedOff.Add(i, True)
                             gvTags.SetRowCellValue(i, "img", My.Resources.apply_32x32)
                         Else
-                            thy_gvTags_selections.Add(i, False)
+                            _gvTags_printedOff.Add(i, False)
                         End If
                     Next
-                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                    _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                 Else
                     ' When logging fails, the row is flagged and kept in place, so the operator
@@ -86,7 +86,7 @@ Partial Public Class FrmMain
                     If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                         RowR.ErrorPrint = True
                         r.EndEdit()
-                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                        _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         ErrorsFound += 1
                     End If
 
@@ -111,7 +111,7 @@ Partial Public Class FrmMain
                 SetControls()
 
             Catch ex As Exception
-                AppLogger.LogMsg(LogLevel.Exception, "FrmMain.Printer1_LabelPrinted in {0}: {1}", Me.Text, ex.Message & vbTab & ex.ToString)
+                AppLogger.LogMsg(LogLevel.Exception, "FrmMain.OnLabelPrinted in {0}: {1}", Me.Text, ex.Message & vbTab & ex.ToString)
                 Try
                     ' Any failure while handling the event still flags the row and starts the next
                     ' one, so one bad label does not stall the batch. Errors in this recovery step
@@ -121,7 +121,7 @@ Partial Public Class FrmMain
                     If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                         RowR.ErrorPrint = True
                         r.EndEdit()
-                        thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                        _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                         ErrorsFound += 1
                         If CheckedRowsInfo.Count > 0 Then
                             CheckedRowsInfo.RemoveAt(0)                        'Index of item just sent to print
@@ -182,8 +182,8 @@ Partial Public Class FrmMain
             Dim LabelSent As Boolean = False
 
             'Find Line with 3 Info's and Print Labels for each line containing Component.
-            If ComponentsNotOnOrder.Count > 0 Then
-                For Each myComponent As ComponentMstr2 In ComponentsNotOnOrder
+            If jobComponents.Count > 0 Then
+                For Each myComponent As ComponentMstr2 In jobComponents
                     ' The key is job number, assembly number, the last character of the assembly
                     ' barcode, then assembly number again. It is compared with the row's JobNbr,
                     ' _Assembly and Component. An empty AssblyBarCode makes Substring throw, and
@@ -211,7 +211,7 @@ Partial Public Class FrmMain
                                     ThicknessInches = ThicknessInches.Substring(0, ThicknessInches.IndexOf(".") + 5)
                                 End If
 
-                                ' "Not Assigned" is printed as blank. This changes the ComponentsNotOnOrder
+                                ' "Not Assigned" is printed as blank. This changes the jobComponents
                                 ' entry for later labels too.
                                 If myComponent.ColorDesc = "Not Assigned" Then myComponent.ColorDesc = ""
                                 If myComponent.StyleDesc = "Not Assigned" Then myComponent.StyleDesc = ""
@@ -245,14 +245,14 @@ Partial Public Class FrmMain
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Exception, "FrmMain.PrintTag in {0}: {1}", Me.Text, ex.Message & vbTab & ex.ToString)
             Try
-                ' This works the same way as the catch in MyPrinter_LabelPrinted. It flags the
+                ' This works the same way as the catch in OnLabelPrinted. It flags the
                 ' row, counts the error and moves on to the next index.
                 Dim r As DataRowView = DirectCast(gvTags.GetRow(iRowIndex), DataRowView)
                 Dim RowR As dsComponentMstr.ComponentsMstrRow = DirectCast(r.Row, dsComponentMstr.ComponentsMstrRow)
                 If r IsNot Nothing AndAlso RowR IsNot Nothing Then
                     RowR.ErrorPrint = True
                     r.EndEdit()
-                    thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                    _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
                     ErrorsFound += 1
                     If CheckedRowsInfo.Count > 0 Then
                         CheckedRowsInfo.RemoveAt(0)                        'Index of item just sent to print

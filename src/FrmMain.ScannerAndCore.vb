@@ -159,7 +159,7 @@ Partial Public Class FrmMain
         cmsMenu.Show(btnMenu.PointToScreen(New Point(0, 0)), ToolStripDropDownDirection.AboveRight)
     End Sub
 
-    Private Sub mnuSetup_Click(sender As Object, e As EventArgs) Handles mnuOptions.Click
+    Private Sub mnuOptions_Click(sender As Object, e As EventArgs) Handles mnuOptions.Click
         If _scnFeature_Options.IsAllowed Then
             Try
                 ' Check Password Entry
@@ -226,7 +226,7 @@ Partial Public Class FrmMain
         End Using
     End Sub
 
-    Private Sub mnuReport_Click(sender As Object, e As EventArgs) Handles mnuTags.Click
+    Private Sub mnuTags_Click(sender As Object, e As EventArgs) Handles mnuTags.Click
         ' _core is Nothing when no connection has been made, and is passed on as is.
         Using frm As New FrmReport(_core)
             frm.ShowDialog()
@@ -300,8 +300,8 @@ Partial Public Class FrmMain
         ' on the other status labels.
         lblTagCount.Text = String.Format(lblTagCount.Tag.ToString, 0)
         lblTagCount.Left = (Width / 2) - (lblTagCount.Width / 2)
-        thy_dsTagData.TagData.Clear()
-        thy_dsTagData.TagData.AcceptChanges()
+        _tagDataSet.TagData.Clear()
+        _tagDataSet.TagData.AcceptChanges()
 
     End Sub
 

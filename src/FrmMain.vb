@@ -22,7 +22,7 @@ Partial Public Class FrmMain
     'Printing objects
     Private currentDorreLioTag As CabineTRACK.DorreLio.TagStructure.DorreLio128 = Nothing
 
-    Private desabled_KeyPreview As Boolean = False
+    Private disabled_KeyPreview As Boolean = False
 
 
     ''' <summary>
@@ -32,7 +32,7 @@ Partial Public Class FrmMain
     Private Const JobNumPattern As String = "^01[0-9]{14}"
 
     Private assblyRequestCompleted As Boolean = False
-    Dim ComponentsNotOnOrder As New List(Of ComponentMstr2)
+    Dim jobComponents As New List(Of ComponentMstr2)
 
     Dim lastBatchCsvLoadedInDir As String = ""
 
@@ -41,21 +41,21 @@ Partial Public Class FrmMain
     Public Const EVENTLOGGER_LOGNAME As String = "DorreLio"
     Public elog As New EventLog
 
-    Private thy_ComponentMstrDataTable_Desktop As dsComponentMstr.ComponentsMstrDataTable
-    Private thy_dsComponentMstr_Desktop As dsComponentMstr
-    Private thy_gvTags_rowCounter_visibility As Integer = 0
-    Private thy_gvTags_rowCounter As Integer = 0
+    Private _componentMstrDataTable_Desktop As dsComponentMstr.ComponentsMstrDataTable
+    Private _dsComponentMstr_Desktop As dsComponentMstr
+    Private _gvTags_rowCounter_visibility As Integer = 0
+    Private _gvTags_rowCounter As Integer = 0
     ''' <summary>
     ''' Keyed by the grid's list source row index; True shows the printed icon in the "Printed
     ''' Off" column. Every bound row needs an entry before the grid paints.
     ''' </summary>
-    Private thy_gvTags_selections As New Dictionary(Of Integer, Boolean)
-    Private thy_gvTags_selections_visibility As New List(Of Integer)
-    Private thy_gvTags_selectedCounter As Integer = 0
-    Private thy_canAutoLoadTags As Boolean = False
+    Private _gvTags_printedOff As New Dictionary(Of Integer, Boolean)
+    Private _gvTags_selections_visibility As New List(Of Integer)
+    Private _gvTags_selectedCounter As Integer = 0
+    Private _canAutoLoadTags As Boolean = False
 
-    Private thy_tagDataDataTable As dsTagData.TagDataDataTable
-    Private thy_dsTagData As dsTagData
+    Private _tagDataDataTable As dsTagData.TagDataDataTable
+    Private _tagDataSet As dsTagData
 
     Private _validator As RenleTro.Windows.Forms.FormValidator
 #End Region
@@ -81,13 +81,13 @@ Partial Public Class FrmMain
             MyBase.OnLoad(e)
 
             LoadControls()
-            thy_dsComponentMstr_Desktop = New dsComponentMstr
+            _dsComponentMstr_Desktop = New dsComponentMstr
             ' The DataMember names must match the typed dataset table names exactly, or the
             ' grids show nothing.
-            gcTags.DataSource = thy_dsComponentMstr_Desktop
+            gcTags.DataSource = _dsComponentMstr_Desktop
             gcTags.DataMember = "ComponentsMstr"
-            thy_dsTagData = New dsTagData
-            gcVisibTags.DataSource = thy_dsTagData
+            _tagDataSet = New dsTagData
+            gcVisibTags.DataSource = _tagDataSet
             gcVisibTags.DataMember = "TagData"
 
             ' The unbound column is added after binding, so it is added alongside the bound
@@ -336,18 +336,18 @@ Partial Public Class FrmMain
     Private Sub clearTags()
         Try
             'Clear data from the data set
-            If Me.thy_dsComponentMstr_Desktop IsNot Nothing Then
-                thy_dsComponentMstr_Desktop.ComponentsMstr.Clear()
+            If Me._dsComponentMstr_Desktop IsNot Nothing Then
+                _dsComponentMstr_Desktop.ComponentsMstr.Clear()
                 ' Leaves the table with no pending changes after the rows are removed.
-                thy_dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
+                _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
             End If
 
             ' Rows and selection entries are cleared together so row indexes and dictionary
             ' keys stay in step.
-            thy_gvTags_rowCounter = 0
-            thy_gvTags_selections.Clear()
+            _gvTags_rowCounter = 0
+            _gvTags_printedOff.Clear()
             'clear master set of parts ordered for the batch
-            ComponentsNotOnOrder.Clear()
+            jobComponents.Clear()
             'disable print button
             btnSendToPrinter.Enabled = False
         Catch ex As Exception
@@ -358,7 +358,7 @@ Partial Public Class FrmMain
         ' Fills the value only when the grid has not supplied one.
         If e.Value Is Nothing Then
             ' The indexer throws KeyNotFoundException for a row index with no entry.
-            If thy_gvTags_selections(e.ListSourceRowIndex) Then
+            If _gvTags_printedOff(e.ListSourceRowIndex) Then
                 e.Value = My.Resources.apply_32x32
             Else
                 e.Value = My.Resources.cancel_32x32
@@ -374,9 +374,9 @@ Partial Public Class FrmMain
         ' Object type lets the column hold the images supplied by
         ' gvTags_CustomUnboundColumnData.
         tokenCol.UnboundType = DevExpress.Data.UnboundColumnType.Object
-        Dim picEditt As New DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
-        picEditt.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
-        tokenCol.ColumnEdit = picEditt
+        Dim picEdit As New DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+        picEdit.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
+        tokenCol.ColumnEdit = picEdit
 
     End Sub
 
