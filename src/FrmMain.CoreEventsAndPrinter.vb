@@ -129,22 +129,6 @@ Partial Public Class FrmMain
                         If assetList IsNot Nothing AndAlso assetList.AssetList IsNot Nothing AndAlso assetList.AssetList.Count > 0 Then
                             For Each asset As AssetMaster In assetList.AssetList
 
-                                Dim intValue As String = ""
-                                Dim litValue As String = ""
-                                Dim strvalue As String = asset.Assembly
-                                For Each ch As Char In strvalue
-                                    If Char.IsDigit(ch) Then
-                                        intValue += ch
-                                    Else
-                                        litValue += ch
-                                    End If
-                                Next
-
-
-                                ' Convert the numeric string to integer
-                                Dim assmNum As Integer = 0
-                                Integer.TryParse(intValue, assmNum)
-
                                 If cmp.JobNbr = asset.JobNbr And cmp._Assembly = asset.Assembly And cmp.Component = asset.Component Then
                                     If Not asset.Status = "Stocked" Then
                                         cmp.PrintedOff = True
@@ -218,13 +202,9 @@ Partial Public Class FrmMain
         componentList.Sort(Function(elementA, elementB)
 
                                Dim intValue As String = ""
-                               Dim litValue As String = ""
-                               Dim strvalue As String = elementA._Assembly
-                               For Each ch As Char In strvalue
+                               For Each ch As Char In elementA._Assembly
                                    If Char.IsDigit(ch) Then
                                        intValue += ch
-                                   Else
-                                       litValue += ch
                                    End If
                                Next
 
@@ -232,13 +212,9 @@ Partial Public Class FrmMain
                                Dim assmNumA As Integer = 0
                                Integer.TryParse(intValue, assmNumA)
                                intValue = ""
-                               litValue = ""
-                               strvalue = elementB._Assembly
-                               For Each ch As Char In strvalue
+                               For Each ch As Char In elementB._Assembly
                                    If Char.IsDigit(ch) Then
                                        intValue += ch
-                                   Else
-                                       litValue += ch
                                    End If
                                Next
 
@@ -301,9 +277,9 @@ Partial Public Class FrmMain
                     newTag.Type = GetTagtype
                     ' Size is whole inches plus 32nds, e.g. 23 in and 3/32 gives 23.09375,
                     ' stored as 23.0938 after rounding to four places.
-                    newTag.Height = CDec(CType(publishTag.HeightIN + publishTag.Height32nd / 32.0, Double))
+                    newTag.Height = CDec(publishTag.HeightIN + publishTag.Height32nd / 32.0)
                     newTag.Height = Math.Round(newTag.Height, 4)
-                    newTag.Width = CDec(CType(publishTag.WidthIN + publishTag.Width32nd / 32.0, Double))
+                    newTag.Width = CDec(publishTag.WidthIN + publishTag.Width32nd / 32.0)
                     newTag.Width = Math.Round(newTag.Width, 4)
                     newTag.EndEdit()
                     _tagDataSet.TagData.AddTagDataRow(newTag)
@@ -313,7 +289,7 @@ Partial Public Class FrmMain
                     ' label is then centred on the form, e.g. a form width of 800 and a label
                     ' width of 120 put it at 340.
                     lblTagCount.Text = String.Format(lblTagCount.Tag.ToString(), gvVisibTags.RowCount)
-                    lblTagCount.Left = CInt((Me.Width() / 2) - (lblTagCount.Width / 2))
+                    lblTagCount.Left = CInt((Me.Width / 2) - (lblTagCount.Width / 2))
                 End If
                 gvTags.RefreshData()
             End If
@@ -431,37 +407,27 @@ Partial Public Class FrmMain
                     stateDesc = "Initializing"
                     forecolor = Color.Black
                     backcolor = Color.Yellow
-
-                    Exit Select
                 Case PrinterControl.CtrlState.Stopped
                     stateDesc = "Stopped"
                     forecolor = Color.Black
                     backcolor = Color.Red
-
-                    Exit Select
                 Case PrinterControl.CtrlState.Faulted
                     stateDesc = "Faulted"
                     forecolor = Color.Black
                     backcolor = Color.Red
-
-                    Exit Select
                 Case PrinterControl.CtrlState.Idle
                     stateDesc = "Idle"
                     forecolor = Color.Black
                     backcolor = Color.LimeGreen
-
-                    Exit Select
                 Case PrinterControl.CtrlState.PrintingLabel
                     stateDesc = "Printing"
                     forecolor = Color.Black
                     backcolor = Color.Green
-                    Exit Select
                 ' Any state not listed is shown as "Unknown" on red.
                 Case Else
                     stateDesc = "Unknown"
                     forecolor = Color.Black
                     backcolor = Color.Red
-                    Exit Select
             End Select
 
             ' This label also shows the connection text from UpdatePrinterStatusText, so
@@ -489,9 +455,8 @@ Partial Public Class FrmMain
                 End If
             End If
 
-            Dim printerStr As String = String.Format("Printer: {0}", If(bConnected, "Connected", "Disconnected"))
-            lblPrinterStatus.Text = printerStr
-            lblPrinterStatus.ForeColor = If(bConnected, Color.Black, Color.Black)
+            lblPrinterStatus.Text = String.Format("Printer: {0}", If(bConnected, "Connected", "Disconnected"))
+            lblPrinterStatus.ForeColor = Color.Black
             lblPrinterStatus.BackColor = If(bConnected, Color.LimeGreen, Color.Red)
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Error, "{0} Update PrinterStatusText error occurred! {1}", Me.Text, ex.Message & vbCrLf & ex.ToString())

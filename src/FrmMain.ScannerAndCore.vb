@@ -316,7 +316,7 @@ Partial Public Class FrmMain
         End If
         lblScannerStatus.Text = String.Format(lblScannerStatus.Tag.ToString, If(bIsAttached, "Connected", "Disconnected"))
         lblScannerStatus.BackColor = If(bIsAttached, Color.LimeGreen, Color.Red)
-        lblScannerStatus.ForeColor = If(bIsAttached, Color.Black, Color.Black)
+        lblScannerStatus.ForeColor = Color.Black
 
     End Sub
 

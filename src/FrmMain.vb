@@ -277,7 +277,7 @@ Partial Public Class FrmMain
                 'Line number has a letter prefix (e.g. 'B')
                 departmentStr = lineNumStr.Substring(0, 1)
                 ' Only a single-letter prefix is handled. "BB7" makes CInt("B7") throw.
-                lineNumVal = CInt((lineNumStr.Substring(1)))
+                lineNumVal = CInt(lineNumStr.Substring(1))
             End If
 
             Dim assemblyNum As String = ""
@@ -327,7 +327,7 @@ Partial Public Class FrmMain
             Case 15
                 Descript = "Big Whiteboard"
             Case Else
-                Descript = theDIN.ToString
+                Descript = theDIN
         End Select
 
         Return Descript

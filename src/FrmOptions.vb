@@ -73,7 +73,7 @@ Public Class FrmOptions
         If Security.EncryptStringSHA256(txtCurrentPassword.Text) = App.Configuration.InstalledResourceCode Then
 
             If txtNewPassword1.Text = txtNewPassword2.Text Then
-                App.Configuration.InstalledResourceCode = Security.EncryptStringSHA256(txtNewPassword1.Text).ToString
+                App.Configuration.InstalledResourceCode = Security.EncryptStringSHA256(txtNewPassword1.Text)
                 ' The new password is written at once, whether the dialog is later confirmed or
                 ' cancelled.
                 App.Configuration.Write()
