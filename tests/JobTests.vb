@@ -31,14 +31,14 @@ Public Class JobTests
     End Function
 
     <Test>
-    Public Sub Job01_StartShowsStationAndWritesLog()
+    Public Sub StartShowsStationAndWritesLog()
         Assert.That(frm.Text, [Is].EqualTo("Label Printing"))
         Assert.That(frm.lblStationName.Text, [Is].EqualTo("TEST STATION A"))
         Assert.That(IO.File.ReadAllText(Path.Combine(Dir, "app.log")), Does.Contain("Trying to connect to CORE EndPoint"))
     End Sub
 
     <Test>
-    Public Sub Job02_DevicesConnectAndCoreAuthenticates()
+    Public Sub DevicesConnectAndCoreAuthenticates()
         Assert.That(frm.lblCoreStatus.Text, [Is].EqualTo("Core: Connected"))
         Assert.That(frm.lblCoreStatus.BackColor, [Is].EqualTo(Color.LimeGreen))
         Assert.That(frm.lblPrinterStatus.BackColor, [Is].EqualTo(Color.LimeGreen))
@@ -53,7 +53,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job03_SearchFillsGridUnprintedFirstAndResetEmptiesIt()
+    Public Sub SearchFillsGridUnprintedFirstAndResetEmptiesIt()
         Search(frm, "31001-A5")
         Assert.That(Pump(Function() frm.gvTags.RowCount = 5), [Is].True)
         Assert.That(Cells(frm, "_Assembly"), [Is].EqualTo({"4R", "7F", "30L", "1L", "2F"}))
@@ -81,14 +81,14 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job04_ScannedJobFillsOrderAndSearches()
+    Public Sub ScannedJobFillsOrderAndSearches()
         AppendLine("scanner.txt", "31001-A5")
         Assert.That(Pump(Function() frm.gvTags.RowCount = 5), [Is].True)
         Assert.That(frm.txtJobNum.Text, [Is].EqualTo("31001-A5"))
     End Sub
 
     <Test>
-    Public Sub Job05_SelectAllAndUnselectAll()
+    Public Sub SelectAllAndUnselectAll()
         LoadJob(frm)
         frm.btnSelectAll.PerformClick()
         Assert.That(frm.gvTags.SelectedRowsCount, [Is].EqualTo(5))
@@ -100,7 +100,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job06_PrintSelectedRowsInOrderAndLogThem()
+    Public Sub PrintSelectedRowsInOrderAndLogThem()
         LoadJob(frm)
         Dim ids = Cells(frm, "_Id")
         frm.btnSelectAll.PerformClick()
@@ -127,7 +127,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job07_LabelAppliedMarksRowScanned()
+    Public Sub LabelAppliedMarksRowScanned()
         LoadJob(frm)
         frm.btnSelectAll.PerformClick()
         frm.gvTags.UnselectRow(1) : frm.gvTags.UnselectRow(2) : frm.gvTags.UnselectRow(3) : frm.gvTags.UnselectRow(4)
@@ -141,7 +141,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job08_RowColoursFollowStatus()
+    Public Sub RowColoursFollowStatus()
         LoadJob(frm)
         Wait(200)
         Assert.That(RowColor(frm, 3).ToArgb(), [Is].EqualTo(Color.LightGreen.ToArgb()))
@@ -153,7 +153,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job09_VisibilityListsEachTagOnceAndClears()
+    Public Sub VisibilityListsEachTagOnceAndClears()
         Dim tag As New CabineTRACK.DorreLio.TagStructure.DorreLio128(0, 2, 20, 10, 30.25, 8, 12, 16, 31001, "A", 5, 4, "R", 4)
         Dim hex As String = tag.GetHexString()
         AppendLine("TestCore.input.txt", "TAG " & hex)
@@ -172,7 +172,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job10_OptionsBehindPasswordSavesSettings()
+    Public Sub OptionsBehindPasswordSavesSettings()
         Dim moved As String = Path.Combine(Dir, "MovedCore.xml")
         IO.File.WriteAllText(moved, IO.File.ReadAllText(TestData).Replace("TEST STATION", "MOVED STATION"))
         Dim pass = Answer("Enter Password", Sub(f)
@@ -203,7 +203,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job11_BarcodeEntryShowsStationName()
+    Public Sub BarcodeEntryShowsStationName()
         Dim shown As String = Nothing
         Dim hasImage As Boolean
         Dim dlg = Answer("Barcode Entry", Sub(f)
@@ -219,7 +219,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job12_TagTotalsCountsAssetsOfJob()
+    Public Sub TagTotalsCountsAssetsOfJob()
         Dim totals As String = Nothing
         Dim dlg = Answer("Tag Totals", Sub(f)
                                             Dim r As FrmReport = CType(f, FrmReport)
@@ -234,7 +234,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job13_CloseSavesWindowAndRestartRestoresIt()
+    Public Sub CloseSavesWindowAndRestartRestoresIt()
         frm.Bounds = New Rectangle(40, 30, 900, 700)
         frm.mnuExit.PerformClick()
         Assert.That(frm.IsDisposed OrElse Not frm.Visible, [Is].True)
@@ -252,7 +252,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub Job14_PrinterStateLabelFollowsPrinter()
+    Public Sub PrinterStateLabelFollowsPrinter()
         Assert.That(Pump(Function() frm.lblPrinterStatus.Text = "Printer state: Idle"), [Is].True)
         Dim seen As New List(Of String)
         AddHandler frm.lblPrinterStatus.TextChanged, Sub() seen.Add(frm.lblPrinterStatus.Text)
