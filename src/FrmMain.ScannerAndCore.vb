@@ -50,17 +50,17 @@ Partial Public Class FrmMain
                 Dim selectedRows As Integer() = gvTags.GetSelectedRows()
                 Dim rowIsSelectedChange As Boolean = False
 
-                ' All three printed columns must hold Boolean values; a DBNull cell fails the
+                ' All three status columns must hold Boolean values; a DBNull cell fails the
                 ' implicit conversion and the row paint throws.
-                Dim tagCabZipPrinted As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportCabZipPrinted)
-                Dim tagInsPanelPrinted As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportInsPanelPrinted)
-                Dim tagNOTPanelPrinted As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportNOTPanelPrinted)
-                ' Cab/zip printed wins over both panel flags (pink, red when selected). Otherwise:
-                ' both panels printed or NOT panel only gives light green/green, ins panel only
-                ' gives yellow/dark goldenrod, neither gives no colour/dark gray.
-                If tagCabZipPrinted = False Then
-                    If tagInsPanelPrinted Then
-                        If tagNOTPanelPrinted Then
+                Dim tagErrorPrint As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportErrorPrint)
+                Dim tagPrintedOff As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportPrintedOff)
+                Dim tagScanSuccess As Boolean = gvTags.GetRowCellValue(e.RowHandle, Config.PrmTagReportScanSuccess)
+                ' A print error wins over both other flags (pink, red when selected). Otherwise:
+                ' scanned gives light green/green, printed only gives yellow/dark goldenrod,
+                ' neither gives no colour/dark gray.
+                If tagErrorPrint = False Then
+                    If tagPrintedOff Then
+                        If tagScanSuccess Then
                             If selectedRows.Length > 0 Then
                                 For ix As Integer = 0 To gvTags.SelectedRowsCount - 1
                                     Dim idx As Integer = selectedRows(ix)
@@ -91,7 +91,7 @@ Partial Public Class FrmMain
                                 e.Appearance.BackColor = Color.Yellow
                             End If
                         End If
-                    ElseIf tagNOTPanelPrinted Then
+                    ElseIf tagScanSuccess Then
                         If selectedRows.Length > 0 Then
                             For ix As Integer = 0 To gvTags.SelectedRowsCount - 1
                                 Dim idx As Integer = selectedRows(ix)
