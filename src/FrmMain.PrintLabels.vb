@@ -42,18 +42,18 @@ Partial Public Class FrmMain
                         CheckedRowsInfo(i) -= 1
                     Next
 
-                    Dim ComponentMstrB As dsComponentMstr.ComponentsMstrRow = _dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow
-                    Dim ComponentMstrRB As dsComponentMstr.ComponentsMstrRow = DirectCast(gvTags.GetRow(FromIndex).Row, dsComponentMstr.ComponentsMstrRow)
+                    Dim copyRow As dsComponentMstr.ComponentsMstrRow = _dsComponentMstr_Desktop.ComponentsMstr.NewComponentsMstrRow
+                    Dim printedRow As dsComponentMstr.ComponentsMstrRow = DirectCast(gvTags.GetRow(FromIndex).Row, dsComponentMstr.ComponentsMstrRow)
                     ' The cloned ItemArray gives the new row its own copy of the field values.
-                    ComponentMstrB.ItemArray = DirectCast(ComponentMstrRB.ItemArray.Clone, Object())
+                    copyRow.ItemArray = DirectCast(printedRow.ItemArray.Clone, Object())
                     ' The copy takes the next id. For example, tagSeq 120 gives _Id "121" and
                     ' leaves tagSeq at 121.
-                    ComponentMstrB._Id = (tagSeq + 1).ToString
+                    copyRow._Id = (tagSeq + 1).ToString
                     ' The copy starts with no scan result and no print error.
-                    ComponentMstrB.ScanSuccess = False
-                    ComponentMstrB.ErrorPrint = False
+                    copyRow.ScanSuccess = False
+                    copyRow.ErrorPrint = False
                     tagSeq += 1
-                    _dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(ComponentMstrB)
+                    _dsComponentMstr_Desktop.ComponentsMstr.AddComponentsMstrRow(copyRow)
                     _dsComponentMstr_Desktop.ComponentsMstr.AcceptChanges()
 
                     ' The code treats the last grid row as the copy just added and marks it

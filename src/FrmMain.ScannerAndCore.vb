@@ -167,8 +167,8 @@ Partial Public Class FrmMain
                 Dim bIsAuthorized As Boolean
                 ' The return value is checked before anything is released, so a refused password
                 ' leaves the service and devices as they were.
-                Dim bAlreadyPrompted As Boolean = False
-                bIsAuthorized = CheckPasswordEntry(ixResource, bAlreadyPrompted)
+                Dim bCancelled As Boolean = False
+                bIsAuthorized = CheckPasswordEntry(ixResource, bCancelled)
                 If bIsAuthorized = False Then Exit Sub
                 StationData_CoreRelease()
                 DevCtrl_DevicesDisconnect()

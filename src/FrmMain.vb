@@ -369,14 +369,14 @@ Partial Public Class FrmMain
 
     Private Sub CreateGridViewColumns(ByVal gvTags As DevExpress.XtraGrid.Views.Grid.GridView)
         'Picture column with unbound data that shows whether the row has been printed off
-        Dim tokenCol As DevExpress.XtraGrid.Columns.GridColumn = gvTags.Columns.AddVisible("Printed Off")
-        tokenCol.AppearanceHeader.FontSizeDelta = 4
+        Dim printedOffCol As DevExpress.XtraGrid.Columns.GridColumn = gvTags.Columns.AddVisible("Printed Off")
+        printedOffCol.AppearanceHeader.FontSizeDelta = 4
         ' Object type lets the column hold the images supplied by
         ' gvTags_CustomUnboundColumnData.
-        tokenCol.UnboundType = DevExpress.Data.UnboundColumnType.Object
+        printedOffCol.UnboundType = DevExpress.Data.UnboundColumnType.Object
         Dim picEdit As New DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
         picEdit.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
-        tokenCol.ColumnEdit = picEdit
+        printedOffCol.ColumnEdit = picEdit
 
     End Sub
 
